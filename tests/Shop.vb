@@ -54,8 +54,11 @@ Public MustInherit Class ShopTest
                 End Try
             End Sub
         timer.Start()
-        act()
-        timer.Dispose()
+        Try
+            act()
+        Finally
+            timer.Dispose()
+        End Try
         If failure IsNot Nothing Then Throw failure
     End Sub
 
