@@ -30,23 +30,22 @@ Public Class Form1
     End Function
 
     ''' <summary>
-    ''' Returns True only if the file was written. ErrInfo is passed ByVal, so the error message
-    ''' never reaches the caller and failure shows only as False.
+    ''' Returns True only if the file was written. On failure ErrInfo gets the error message.
     ''' </summary>
     Public Function SaveTextToFile(ByVal strData As String,
  ByVal FullPath As String,
-   Optional ByVal ErrInfo As String = "") _
+   Optional ByRef ErrInfo As String = "") _
    As Boolean
         Dim bAns As Boolean = False
-        Dim objReader As IO.StreamWriter
 
         Try
             ' This constructor overwrites the file instead of appending, so callers pass the old
             ' contents plus the new records. StreamReader and StreamWriter both default to UTF-8,
-            ' which lets ¦ read back the same way it was written.
-            objReader = New IO.StreamWriter(FullPath)
-            objReader.Write(strData)
-            objReader.Close()
+            ' which lets ¦ read back the same way it was written. Using closes the file even when
+            ' the write fails.
+            Using objReader As New IO.StreamWriter(FullPath)
+                objReader.Write(strData)
+            End Using
             bAns = True
         Catch Ex As Exception
             ErrInfo = Ex.Message
@@ -389,11 +388,11 @@ Public Class Form1
             End If
 
             ' next stage validate stock file ........
-            If ivalid = True And TextBox2.Lines(iCount).ToString.Trim().Length > 0 And CStr(TextBox2.Lines(iCount).ToString) <> "" Then
+            If ivalid = True And strErrInfo = "" And TextBox2.Lines(iCount).ToString.Trim().Length > 0 And CStr(TextBox2.Lines(iCount).ToString) <> "" Then
                 ' "#text#" matches any field with a # on each side. That covers descriptions,
                 ' amounts, prices and locations, not only descriptions. This check runs only while
-                ' ivalid is True, so once any row fails, later rows are not checked against the
-                ' file.
+                ' ivalid is True and the file was read, so once any row fails, later rows are not
+                ' checked against the file.
                 iSearch = Contents.IndexOf("#" & TextBox2.Lines(iCount).ToString.Trim() & "#")
                 If iSearch > -1 Then ' desc found in stock file
                     ' error match in file stock so cannot add stock item(s) as already exist
@@ -403,7 +402,7 @@ Public Class Form1
             End If
 
             ' Check desc field is not found as stock code in file stock
-            If ivalid = True And TextBox2.Lines(iCount).ToString.Trim().Length > 0 And CStr(TextBox2.Lines(iCount).ToString) <> "" Then
+            If ivalid = True And strErrInfo = "" And TextBox2.Lines(iCount).ToString.Trim().Length > 0 And CStr(TextBox2.Lines(iCount).ToString) <> "" Then
                 ' Every record opens with ¦ followed by the stock code and a #, so "¦text#" can
                 ' only match a stock code field.
                 iSearch = Contents.IndexOf("¦" & TextBox2.Lines(iCount).ToString.Trim() & "#")
@@ -472,9 +471,9 @@ Public Class Form1
                     strNewShelfLoc2 = "e.g.A36"
                 End If
 
-                ' A row is saved only when its description line is not empty. A code, amount or
+                ' A row is saved only when its description line is not blank. A code, amount or
                 ' price with no description is dropped.
-                If CStr(TextBox2.Lines(iCount).ToString()) <> "" Then
+                If CStr(TextBox2.Lines(iCount).ToString()).Trim() <> "" Then
                     ' add to file stock (memory dataset only)...
                     iNumNewItems = iNumNewItems + 1
                     ' Each record is written as
@@ -493,9 +492,7 @@ Public Class Form1
                 Debug.WriteLine("File Contents: " & Contents)
                 strErrInfo2 = SaveTextToFile(Contents, My.Settings.newdirect & "stock.txt", strErrInfo)
             Else
-                ' When the read in Button1_Click failed, the stock file is replaced by the text
-                ' "Error reading file" instead of the new records.
-                strErrInfo2 = SaveTextToFile("Error reading file", My.Settings.newdirect & "stock.txt", strErrInfo)
+                ' When the read in Button1_Click failed, the stock file is left as it is.
                 Contents = "Error reading file"
             End If
 
@@ -505,6 +502,9 @@ Public Class Form1
                 ivalid = False
                 ' exit button click event as no stock item(s) where entered..
 
+            ElseIf strErrInfo <> "" Then
+                ' The read or the save failed, so nothing was added and the counter stays.
+                MsgBox("Error reading or saving file stock.txt - check it exists and is not in use. No stock items added", vbExclamation, "Information")
             Else
                 ' increase stock amount on dashboard.....
 
@@ -522,7 +522,7 @@ Public Class Form1
                     Dim textPrinter As TextPrint
                     For iCount = 0 To 34
                         strNewStockCode2 = TextBox1.Lines(iCount).ToString().Trim()
-                        If CStr(TextBox2.Lines(iCount).ToString()) <> "" Then
+                        If CStr(TextBox2.Lines(iCount).ToString()).Trim() <> "" Then
                             ' add the item to the printout text
                             mytext = mytext & "St Code: " & strNewStockCode2 & Environment.NewLine & "  Desc: " & TextBox2.Lines(iCount).ToString() & "  Num in stock:  " & TextBox3.Lines(iCount).ToString() & "  Replen price: " & TextBox4.Lines(iCount).ToString() & "  Sell price: " & TextBox5.Lines(iCount).ToString() & "  Loc: " & TextBox6.Lines(iCount).ToString() & " " & Environment.NewLine
 
@@ -595,8 +595,9 @@ Public Class Form1
 
         Me.TextBox1.Text = strTemp
         ' Assigning Text moves the caret to the start, so it is put back here. It steps back one
-        ' place when anything was removed, even if several characters were removed.
-        Me.TextBox1.Select(iCurrentPos - iDiff, 0)
+        ' place when anything was removed, even if several characters were removed, but not
+        ' before the start.
+        Me.TextBox1.Select(Math.Max(iCurrentPos - iDiff, 0), 0)
 
 
     End Sub
@@ -639,7 +640,7 @@ Public Class Form1
         Next
 
         Me.TextBox2.Text = strTemp
-        Me.TextBox2.Select(iCurrentPos - iDiff, 0)
+        Me.TextBox2.Select(Math.Max(iCurrentPos - iDiff, 0), 0)
 
     End Sub
 
@@ -678,7 +679,7 @@ Public Class Form1
         Next
 
         Me.TextBox3.Text = strTemp
-        Me.TextBox3.Select(iCurrentPos - iDiff, 0)
+        Me.TextBox3.Select(Math.Max(iCurrentPos - iDiff, 0), 0)
     End Sub
 
     Private Sub TextBox4_TextChanged(sender As Object, e As EventArgs) Handles TextBox4.TextChanged
@@ -715,7 +716,7 @@ Public Class Form1
         Next
 
         Me.TextBox4.Text = strTemp
-        Me.TextBox4.Select(iCurrentPos - iDiff, 0)
+        Me.TextBox4.Select(Math.Max(iCurrentPos - iDiff, 0), 0)
     End Sub
 
     Private Sub TextBox5_TextChanged(sender As Object, e As EventArgs) Handles TextBox5.TextChanged
@@ -751,7 +752,7 @@ Public Class Form1
         Next
 
         Me.TextBox5.Text = strTemp
-        Me.TextBox5.Select(iCurrentPos - iDiff, 0)
+        Me.TextBox5.Select(Math.Max(iCurrentPos - iDiff, 0), 0)
     End Sub
 
     Private Sub TextBox6_TextChanged(sender As Object, e As EventArgs) Handles TextBox6.TextChanged
@@ -790,7 +791,7 @@ Public Class Form1
         Next
 
         Me.TextBox6.Text = strTemp
-        Me.TextBox6.Select(iCurrentPos - iDiff, 0)
+        Me.TextBox6.Select(Math.Max(iCurrentPos - iDiff, 0), 0)
 
     End Sub
 
@@ -899,15 +900,16 @@ Public Class Form1
             Dim linesFit As Integer
 
             ' With LineLimit, CharsFit counts only the characters in whole lines that fit, which
-            ' is what drives the page break.
-            ev.Graphics.MeasureString(Mid(strText, UpgradeZeros(i)), Font,
+            ' is what drives the page break. i counts the characters already printed, so the page
+            ' starts at 1-based position i + 1.
+            ev.Graphics.MeasureString(Mid(strText, i + 1), Font,
                                        New SizeF(pageWidth, pageHeight),
                                        fmt, CharsFit, linesFit)
             'returns the number of characters that will fit on a page,
             ' the number of lines there are,
             ' and returns those numbers as CharsFit and LinesFit
             ' which are passed ByRef
-            ev.Graphics.DrawString(Mid(strText, UpgradeZeros(i)), Font, Brushes.Black, rectPrintingArea, fmt)
+            ev.Graphics.DrawString(Mid(strText, i + 1), Font, Brushes.Black, rectPrintingArea, fmt)
             'draws the text onto the Graphics object based on parameters sent to this method.
 
             i = i + CharsFit ' since CharsFit has the number of characters that fit on the page

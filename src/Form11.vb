@@ -18,11 +18,11 @@ Public Class Form11
     End Function
     Public Function SaveTextToFile(ByVal strData As String, ByVal FullPath As String, Optional ErrInfo As String = "") As Boolean
         Dim bAns As Boolean = False
-        Dim objReader As StreamWriter
         Try
-            objReader = New StreamWriter(FullPath)
-            objReader.Write(strData)
-            objReader.Close()
+            ' Using closes the file even when the write fails.
+            Using objReader As New StreamWriter(FullPath)
+                objReader.Write(strData)
+            End Using
             bAns = True
         Catch Ex As Exception
             ErrInfo = Ex.Message
@@ -46,7 +46,7 @@ Public Class Form11
     End Sub
 
     Private Sub Button1_Click(sender As Object, e As EventArgs) Handles Button1.Click
-        If TextBox1.Text = "popeye" Or TextBox1.Text = My.Settings.passwd Then
+        If TextBox1.Text = My.Settings.passwd Then
             Label2.Show()
             Label3.Text = My.Settings.newdirect
             Label3.Show()

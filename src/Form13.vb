@@ -294,12 +294,13 @@ Public Class Form13
             Dim CharsFitted As Integer 'needed after measuring but not used
             Dim CharsFitted1 As Integer
             ' With LineLimit, CharsFitted1 is the number of characters that fit whole lines on
-            ' this page, and it is used to advance h.
-            ev.Graphics.MeasureString(Mid(strText, UpgradeZeros(h)), Font, New SizeF(PageWidth, PageHeight), aStringFormat, CharsFitted1, CharsFitted)
+            ' this page, and it is used to advance h. h counts the characters already printed, so
+            ' the page starts at 1-based position h + 1.
+            ev.Graphics.MeasureString(Mid(strText, h + 1), Font, New SizeF(PageWidth, PageHeight), aStringFormat, CharsFitted1, CharsFitted)
 
             'draws string to be printed to printer. each time it is called h moves further into strText
 
-            ev.Graphics.DrawString(Mid(strText, UpgradeZeros(h)), Font, Brushes.Black, rColumn, aStringFormat)
+            ev.Graphics.DrawString(Mid(strText, h + 1), Font, Brushes.Black, rColumn, aStringFormat)
             'graphics takes the text, font, brush, area and formatting
 
 

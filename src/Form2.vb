@@ -55,7 +55,7 @@ Public Class Form2
             ' Padding after the stock level, by its length, as Form4 and Form7 pad it.
             Dim pad() As Integer = {0, 14, 11, 10, 8, 6}
             Dim reststock() As String = templine.Split("¦"c)
-            For counter = 1 To My.Settings.numberofstockitems
+            For counter = 1 To reststock.Length - 1
                 ' code, description, stock level, replenish cost, sell price, location
                 Dim hashtemp() As String = reststock(counter).Split("#"c)
                 If jtsearch = False OrElse InStr(hashtemp(0), TextBox3.Text.Trim, CompareMethod.Text) > 0 OrElse InStr(hashtemp(1), TextBox3.Text.Trim, CompareMethod.Text) > 0 Then

@@ -37,12 +37,13 @@ Public Class Form4
 
 
     ''' <summary>
-    ''' Returns False on any exception from opening or writing the file.
+    ''' Returns False on any exception from opening or writing the file, with its message in
+    ''' ErrInfo.
     ''' </summary>
     Function SaveTextToFile( _
      ByVal strData As String, _
      ByVal FullPath As String, _
-     Optional ByVal ErrInfo As String = "") _
+     Optional ByRef ErrInfo As String = "") _
      As Boolean
 
         Dim bAns As Boolean = False
@@ -137,10 +138,10 @@ Public Class Form4
 
             reststock = templine
             ' Records are separated by "¦" and fields end in "#", in the order code, description,
-            ' stock level, replenish cost, sell price, location. The setting must not exceed the
-            ' records in the file, and each record needs all six "#" endings; otherwise IndexOf
-            ' returns -1 and Mid raises an exception on the negative length.
-            For counter = 1 To My.Settings.numberofstockitems
+            ' stock level, replenish cost, sell price, location. The records are counted in the
+            ' file, and each record needs all six "#" endings; otherwise IndexOf returns -1 and Mid
+            ' raises an exception on the negative length.
+            For counter = 1 To templine.Where(Function(c) c = "¦"c).Count
                 posrep = reststock.IndexOf("¦")
                 ' Both branches give the 1-based start just after the separator: index 0 gives 2,
                 ' and index 5 gives 7.
@@ -314,7 +315,7 @@ Public Class Form4
             Dim hashtemp As String = ""
 
             reststock = fromfile
-            For counter = 1 To My.Settings.numberofstockitems
+            For counter = 1 To fromfile.Where(Function(c) c = "¦"c).Count
                 posrep = reststock.IndexOf("¦")
                 If posrep = 0 Then
                     posrep = 2

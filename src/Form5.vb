@@ -22,7 +22,7 @@ Public Class Form5
     End Function
 
     Public Function SaveTextToFile(ByVal strData As String,
-       ByVal FullPath As String, Optional ByVal ErrInfo As String = "") As Boolean
+       ByVal FullPath As String, Optional ByRef ErrInfo As String = "") As Boolean
         Dim bAns As Boolean = False
         Dim objReader As System.IO.StreamWriter
         Try
@@ -163,6 +163,11 @@ Public Class Form5
         If foundone = True And GlobalVariables.morestock = False Then
             'File Save code
             filesavestatus = SaveTextToFile(tmpstring2, My.Settings.newdirect & "ReplenOrder.txt", tempvar)
+            ' On a failed save the form stays open with its numbers, so the user can try again.
+            If tempvar <> "" Then
+                MsgBox("Error saving replenish stock order file 'ReplenOrder.txt'")
+                Exit Sub
+            End If
             printquestion = MsgBox("Replenish stock order created - Please contact your suppliers with it - Printout this order?", vbYesNo)
             If printquestion = vbYes Then
                 Dim p As New TextPrint(tempstring)
@@ -180,6 +185,10 @@ Public Class Form5
             ' refused, so nothing is saved in either case.
             If loadrepfilecontents = "" And reporder <> "" Then
                 filesavestatus = SaveTextToFile(reporder & tmpstring2, My.Settings.newdirect & "ReplenOrder.txt", tempvar)
+                If tempvar <> "" Then
+                    MsgBox("Error saving replenish stock order file 'ReplenOrder.txt'")
+                    Exit Sub
+                End If
                 printquestion = MsgBox("Additions to replenish stock order complete with todays date - Please contact your suppliers with it - Printout addition(s)?", vbYesNo)
                 If printquestion = vbYes Then
                     Dim p As New TextPrint(tempstring)
@@ -265,11 +274,11 @@ Public Class Form5
             'There are more constructors for StringFormat that will allow you to 
             'right to left read/write for example
             Dim myStringFormat As StringFormat = New StringFormat(StringFormatFlags.LineLimit)
-            ' Mid is 1-based and rejects a start of 0, so the first page starts at character 1.
-            ev.Graphics.MeasureString(Mid(strText, UpgradeZeros(intLastCharacter)), Font,
+            ' Mid is 1-based, so the page starts one past the characters already printed.
+            ev.Graphics.MeasureString(Mid(strText, intLastCharacter + 1), Font,
                 New SizeF(intPageWidth, intPageHeight),
                 myStringFormat, intCharsFitted, intLinesFilled)
-            ev.Graphics.DrawString(Mid(strText, UpgradeZeros(intLastCharacter)), Font,
+            ev.Graphics.DrawString(Mid(strText, intLastCharacter + 1), Font,
                 Brushes.Black, intRectangle, myStringFormat)
             'Check to see if there is more text to print
             intLastCharacter += intCharsFitted

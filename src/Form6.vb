@@ -172,13 +172,13 @@ Public Class Form6
 
     End Function
     ''' <summary>
-    ''' Replaces the whole file with strData. ErrInfo is ByVal, so the message is not passed back
-    ''' and only a False return reports failure. Reader and writer both default to UTF-8, so the
-    ''' non-ASCII "¦" separator survives a round trip.
+    ''' Replaces the whole file with strData. On failure it returns False and puts the message
+    ''' into ErrInfo. Reader and writer both default to UTF-8, so the non-ASCII "¦" separator
+    ''' survives a round trip.
     ''' </summary>
     Function SaveTextToFile(ByVal strData As String, _
                           ByVal FullPath As String, _
-                          Optional ByVal ErrInfo As String = "") As Boolean
+                          Optional ByRef ErrInfo As String = "") As Boolean
         Dim bAns As Boolean = False
         Dim objReader As StreamWriter
         Try
@@ -334,7 +334,8 @@ Public Class Form6
                 ' any "---" inside field text changes too.
                 line = line.Replace("---", "    ")
                 ListBox1.Items.Add(line)
-                ' calculate total cost so far
+                ' calculate total cost so far; a line that does not parse costs 0
+                total = 0
                 If Decimal.TryParse(numberordered1, numberorderedcost) Then
 
 
@@ -420,9 +421,10 @@ Public Class Form6
                 stocklength1 = descstring.IndexOf("Number ordered:-")
                 stockcode = Mid(descstring, orderid, (stocklength1 - orderid + 1))
                 stockcode = stockcode.Trim()
-                ' The first occurrence of the key anywhere in the file is taken as the selected
-                ' record. IndexOf is 0-based, so +1 gives the 1-based start that Mid needs.
-                stocklength = result2.IndexOf(stockcode)
+                ' The key is found as a whole field, between two '#', so a longer key or another
+                ' field that holds it is not taken. The '#' index + 1 is the key's 0-based start,
+                ' and +1 again gives the 1-based start that Mid needs.
+                stocklength = result2.IndexOf("#" + stockcode + "#") + 1
                 stocklength = stocklength + 1
                 stocklength22 = stocklength
                 stock = Mid(result2, stocklength)
@@ -469,20 +471,25 @@ Public Class Form6
                         ' Rewrites the whole order file with this record's flag set to Y. The
                         ' stock increase below is a separate write to stock.txt.
                         result = SaveTextToFile((midtrim + "Y" + Mid(startstockcode, 2)), My.Settings.newdirect & "ReplenOrder.txt", ErrorBuilder2)
+                        If ErrorBuilder2 <> "" Then
+                            MsgBox("Error saving replen file")
+                            Exit Sub
+                        End If
 
                         Dim ee As String = ""
                         stocklength22 = 0
                         stocklength = 0
                         ee = GetFileContents(My.Settings.newdirect & "stock.txt", ErrorBuilder2)
 
-                        If ErrorBuilder2 = "" And ee.Length > 4 Then
+                        If ErrorBuilder2 = "" AndAlso ee.Length > 4 Then
                             stock = ee
                             ' In stock.txt the field straight after the key holds the amount in
-                            ' stock. midtrim keeps everything up to and including the '#' after
-                            ' the key.
-                            stocklength = stock.IndexOf(stockcode)
+                            ' stock. The key is found as a whole field, between two '#', and the
+                            ' '#' index + 2 is its 1-based start. midtrim keeps everything up to
+                            ' and including the '#' after the key.
+                            stocklength = stock.IndexOf("#" + stockcode + "#")
                             If stocklength > -1 Then
-                                stocklength = stocklength + 1
+                                stocklength = stocklength + 2
                                 stocklength22 = stocklength
                                 stock = Mid(ee, stocklength)
                                 stocklength = stock.IndexOf("#")
@@ -506,7 +513,11 @@ Public Class Form6
                                 startstockcode = enerercounterupdate.ToString() + Mid(startstockcode, stocklength + 1)
                                 result4 = SaveTextToFile((midtrim + startstockcode), My.Settings.newdirect & "stock.txt", ErrorBuilder2)
                                 poplist_replen()
-                                MsgBox("Item marked as received and  " + stockcode2 + " added to stock for this item in database file", MsgBoxStyle.Exclamation, "Information")
+                                If ErrorBuilder2 = "" Then
+                                    MsgBox("Item marked as received and  " + stockcode2 + " added to stock for this item in database file", MsgBoxStyle.Exclamation, "Information")
+                                Else
+                                    MsgBox("Item marked as received but error saving stock.txt - please manually adjust amount in stock for this item", MsgBoxStyle.Exclamation, "Information")
+                                End If
 
 
                                 Dim fullOrder As Boolean = True
@@ -543,7 +554,7 @@ Public Class Form6
                                         stocklength1 = descstring.IndexOf("Number ordered:-")
                                         stockcode = Mid(descstring, orderid, (stocklength1 - orderid + 1))
                                         stockcode = stockcode.Trim()
-                                        stocklength = result2.IndexOf(stockcode)
+                                        stocklength = result2.IndexOf("#" + stockcode + "#") + 1
                                         stocklength = stocklength + 1
                                         stocklength22 = stocklength
                                         stock = Mid(result2, stocklength)
@@ -661,7 +672,7 @@ Public Class Form6
                 stocklength1 = descstring.IndexOf("Number ordered:-")
                 stockcode = Mid(descstring, orderid, (stocklength1 - orderid + 1))
                 stockcode = stockcode.Trim()
-                stocklength = result.IndexOf(stockcode)
+                stocklength = result.IndexOf("#" + stockcode + "#") + 1
                 stocklength = stocklength + 1
                 stocklength22 = stocklength
                 stock = Mid(result, stocklength)
@@ -694,6 +705,10 @@ Public Class Form6
                     result3 = MsgBox("This item was marked as " + stockcode2 + "  received and was added to stock amount in database. If you continue please manually adjust amount in stock. Continue?", MsgBoxStyle.YesNo)
                     If result3 = vbYes Then
                         result4 = SaveTextToFile((midtrim + startstockcode), My.Settings.newdirect & "ReplenOrder.txt", ErrorBuilder32)
+                        If ErrorBuilder32 <> "" Then
+                            MsgBox("Error saving replen file")
+                            Exit Sub
+                        End If
                         poplist_replen()
                         MsgBox("Amount ordered changed from " + stockcode2 + " to " + end1 + " for selected item", MsgBoxStyle.Exclamation, "Information")
                     Else
@@ -702,6 +717,10 @@ Public Class Form6
                 End If
                 If Mid(startstockcode, 1, 1) = "N" Then
                     result4 = SaveTextToFile((midtrim + startstockcode), My.Settings.newdirect & "ReplenOrder.txt", ErrorBuilder32)
+                    If ErrorBuilder32 <> "" Then
+                        MsgBox("Error saving replen file")
+                        Exit Sub
+                    End If
                     poplist_replen()
                     MsgBox("Amount ordered changed from " + stockcode2 + " to " + end1 + " for selected item", MsgBoxStyle.Exclamation, "Information")
                 End If

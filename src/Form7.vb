@@ -17,7 +17,7 @@ Public Class Form7
 
     End Function
 
-    Public Function SaveTextToFile(ByVal strData As String, ByVal FullPath As String, Optional ByVal ErrInfo As String = "") As Boolean
+    Public Function SaveTextToFile(ByVal strData As String, ByVal FullPath As String, Optional ByRef ErrInfo As String = "") As Boolean
         Dim bAns As Boolean = False
         Dim objReader As StreamWriter
         Try
@@ -114,9 +114,9 @@ Public Class Form7
             Dim rawlinefromfile As String = ""
             Dim processedlineforarray As String = ""
             rawlinefromfile = thestockdirect
-            ' The number of records read comes from the setting, not from the number of records in
-            ' the file.
-            For x = 1 To My.Settings.numberofstockitems
+            ' The number of records read is the number of "¦" in the file, so a setting that has
+            ' fallen out of step with the file cannot run past its end.
+            For x = 1 To thestockdirect.Where(Function(c) c = "¦"c).Count
 
                 arrowposition = rawlinefromfile.IndexOf("¦")
                 ' The character after the "¦" marker is at the 0-based index plus 2 in Mid. If

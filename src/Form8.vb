@@ -25,12 +25,12 @@ Public Class Form8
     End Function
 
     ''' <summary>
-    ''' ErrInfo is ByVal, so callers never receive the message. Only the Boolean result shows a
-    ''' failure. The file is created or overwritten.
+    ''' On failure it returns False and puts the message in ErrInfo. The file is created or
+    ''' overwritten.
     ''' </summary>
     Public Function SaveTextToFile(ByVal strData As String,
                         ByVal FullPath As String,
-                       Optional ByVal ErrInfo As String = "") As Boolean
+                       Optional ByRef ErrInfo As String = "") As Boolean
         ' Bare bones - it just does it or returns False
         Dim retval As Boolean = False
         Dim objWriter As IO.StreamWriter
@@ -121,8 +121,12 @@ Public Class Form8
         '
         narrins1 = number8 + 1
         ' The number is advanced before the invoice is written, so it is used up even if a later
-        ' step fails. The result of the save is not checked.
+        ' step fails. If it cannot be advanced, nothing is done, as the number would be used again.
         writeok1 = SaveTextToFile(narrins1.ToString, My.Settings.newdirect & "NextInvoiceNo.txt", errdata)
+        If errdata <> "" Then
+            MsgBox("Error saving next invoice number in file 'NextInvoiceNo.txt'")
+            Exit Sub
+        End If
         '
         outputstring = nextinvno & "#" & workdate.ToString("d") & "#" & TextBox1.Text &
                 "#" & TextBox2.Text & "#" & TextBox3.Text & "#"
@@ -139,6 +143,10 @@ Public Class Form8
         ' READ STOCK FILE
         '
         stock = GetFileContents(My.Settings.newdirect & "stock.txt", errdata)
+        If errdata <> "" Then
+            MsgBox("Error reading file stock.txt - check it exists and not been deleted")
+            Exit Sub
+        End If
         Dim work3 As String = ""
         Dim work4 As String = ""
         For i As Integer = 0 To (ListBox1.Items.Count - 1)
@@ -164,11 +172,13 @@ Public Class Form8
             '
             '  MUST WRITE STOCK HERE BEFORE READING NEXT LINE SO STOCK IS REAL TIME
             If linetoedit = "" Then
-                ' The stock text must hold each record as "#description#count#rest", with the
-                ' description found at index 1 or later. Mid is 1-based while IndexOf is 0-based,
-                ' so work3 starts on the '#' before the description, and work9 keeps everything
-                ' before the description, including that '#'.
-                work4 = stock.IndexOf(work12)  ' Stock file = stock
+                ' The stock text must hold each record as "#description#count#rest". The
+                ' description is found as a whole field, between two '#', and the '#' index + 1 is
+                ' its 0-based start; an item no longer in the stock file is left out. Mid is 1-based
+                ' while IndexOf is 0-based, so work3 starts on the '#' before the description, and
+                ' work9 keeps everything before the description, including that '#'.
+                work4 = stock.IndexOf("#" & work12 & "#") + 1  ' Stock file = stock
+                If CInt(work4) = 0 Then Continue For
                 work3 = Mid(stock, CInt(work4))
                 work9 = (Mid(stock, 1, CInt(work4)))
 
@@ -218,6 +228,12 @@ Public Class Form8
             End If
 
         Next i
+        ' Each save writes the whole stock text, so after a failed one the amounts are checked by
+        ' hand. The invoice is still written.
+        If errdata <> "" Then
+            MsgBox("Error saving file stock.txt - please check amount in stock of the items on this invoice (Opt 3 Main Menu)")
+            errdata = ""
+        End If
         ' The last order field already ends in '#', so the notes follow "##*#". Shortfall messages
         ' are placed before the staff notes.
         outputstring = outputstring & "#*#" & specialti
@@ -231,7 +247,11 @@ Public Class Form8
         If errdata3 <> "" Then ' INVOICE FILE NOT FOUND - HENCE NEW INVOICE
             writeok = SaveTextToFile(outputstring, file1, errdata)
 
-            MsgBox("Invoice successfully created - Invoice number: " & nextinvno, 48, "Information")
+            If errdata = "" Then
+                MsgBox("Invoice successfully created - Invoice number: " & nextinvno, 48, "Information")
+            Else
+                MsgBox("Error saving invoice - Invoice number: " & nextinvno & " not created. Stock was already taken for this order, please adjust it (Opt 3 Main Menu)", 48, "Information")
+            End If
             Me.Close()
         Else ' INVOICE FILE ALREADY EXISTS - TAKE NEXT INVOICE NUMBER
             ' The number file already holds number8 + 1 from the earlier save, so the invoice
@@ -241,15 +261,25 @@ Public Class Form8
             '
             If ErrInfo2 = "" Then
                 file1 = My.Settings.newdirect & nextinvno & "Invoice.txt"
+                ' The invoice text starts with its number, which is now the new one.
+                outputstring = nextinvno & outputstring.Substring(outputstring.IndexOf("#"))
                 '
                 If Integer.TryParse(nextinvno, number8) Then
                     narrins1 = number8 + 1
                     writeok1 = SaveTextToFile(narrins1.ToString, My.Settings.newdirect & "NextInvoiceNo.txt", errdata)
                 End If
+            Else
+                ' file1 still names the existing invoice, so nothing is written over it.
+                errdata = ErrInfo2
             End If
 
-            writeok = SaveTextToFile(outputstring, file1, errdata)
-            MsgBox("Invoice successfully created - Invoice number: " & nextinvno, 48, "Information")
+            ' Nor is an invoice written under a number that the number file was not advanced past.
+            If errdata = "" Then writeok = SaveTextToFile(outputstring, file1, errdata)
+            If errdata = "" Then
+                MsgBox("Invoice successfully created - Invoice number: " & nextinvno, 48, "Information")
+            Else
+                MsgBox("Error saving invoice - Invoice number: " & nextinvno & " not created. Stock was already taken for this order, please adjust it (Opt 3 Main Menu)", 48, "Information")
+            End If
             Me.Close()
         End If
 

@@ -29,10 +29,10 @@ Public Class Form9
     'saving new file contents
     Function SaveTextToFile(ByVal strData As String,
         ByVal FullPath As String,
-       Optional ByVal ErrInfo As String = "") As Boolean
+       Optional ByRef ErrInfo As String = "") As Boolean
 
-        ' This overwrites any existing file. Failure shows only as a False result, because ErrInfo
-        ' is passed by value.
+        ' This overwrites any existing file. On failure the result is False and ErrInfo holds the
+        ' message.
         Dim bAns As Boolean = False
         Dim objReader As IO.StreamWriter
         Try
@@ -240,6 +240,7 @@ Public Class Form9
             TextBox10.Hide()
             Label11.Hide()
             Label12.Hide()
+            Button4.Hide()
             MsgBox("Invoice not found")
 
         End If
@@ -443,7 +444,11 @@ Public Class Form9
             infile = infile & "#*#" & notesy
             'save
             DirFile = SaveTextToFile(infile, filename, IErrInfo)
-            MsgBox("Invoice successfully updated with any adjustment or contact detail changes. Please manually adjust any returned stock if refunded (Opt 3 Main Menu)- Invoice number: " & TextBox1.Text.Trim, vbExclamation, "Information")
+            If IErrInfo = "" Then
+                MsgBox("Invoice successfully updated with any adjustment or contact detail changes. Please manually adjust any returned stock if refunded (Opt 3 Main Menu)- Invoice number: " & TextBox1.Text.Trim, vbExclamation, "Information")
+            Else
+                MsgBox("Error saving invoice - Invoice number: " & TextBox1.Text.Trim & " not updated", vbExclamation, "Information")
+            End If
             Close()
         End If
     End Sub
@@ -730,9 +735,9 @@ Public Class Form9
             Dim sfmt As StringFormat = New StringFormat(StringFormatFlags.LineLimit)
 
             ' MeasureString takes a RectangleF and outputs how many chars and lines it can fit in that space.
-            ev.Graphics.MeasureString(Mid(strText, UpgradeZeros(intCharPos)), Font, New SizeF(intPaperWidth, intPaperHeight), sfmt, intLengthOfString, intNumLines)
+            ev.Graphics.MeasureString(Mid(strText, intCharPos + 1), Font, New SizeF(intPaperWidth, intPaperHeight), sfmt, intLengthOfString, intNumLines)
 
-            ev.Graphics.DrawString(Mid(strText, UpgradeZeros(intCharPos)), Font, Brushes.Black, rectPrintingArea, sfmt)
+            ev.Graphics.DrawString(Mid(strText, intCharPos + 1), Font, Brushes.Black, rectPrintingArea, sfmt)
 
             ' intCharPos should advance to the end of the text placed on the page and since intCharPos is 
             ' 0 based and PrintChar is the number of displayed characters (i.e. 1 based)

@@ -16,10 +16,12 @@ Public Class DataFolderTests
         Dim newfolder As String = Path.Combine(Path.GetTempPath(), Path.GetRandomFileName())
         Directory.CreateDirectory(newfolder)
         Dim form As Form11 = MenuForm11()
-        form.TextBox1.Text = "wrong"
-        Click(form.Button1)
-        Assert.Equal({"Invalid password"}, Said)
-        Assert.False(form.TextBox2.Visible)
+        For Each wrong In {"wrong", "popeye"}
+            form.TextBox1.Text = wrong
+            Click(form.Button1)
+            Assert.Equal("Invalid password", Said.Last)
+            Assert.False(form.TextBox2.Visible)
+        Next
         form.TextBox1.Text = "12345"
         Click(form.Button1)
         form.TextBox2.Text = newfolder

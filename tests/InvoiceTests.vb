@@ -55,6 +55,19 @@ Public Class InvoiceTests
         form.ListBox2.SelectedIndex = 1
         form.TextBox1.Text = "5"
         Click(form.Button2)
+        Checkout(form)
+        Assert.Equal({"Invoice successfully created - Invoice number: 12000001"}, Said)
+        Assert.Equal(Invoice(12000001,
+                             "B12  Desc:  Hammer  Loc:A1      Unit Price:-6.00         No. Ordered: 2     =12.00",
+                             "C7  Desc:  Nails box  Loc:B2      Unit Price:-2.00         No. Ordered: 5     =10.00",
+                             "ORDER TOTAL COST= 22.00"),
+                     File.ReadAllText(Settings.newdirect & "12000001Invoice.txt"))
+        Assert.Equal("12000002", File.ReadAllText(Settings.newdirect & "NextInvoiceNo.txt"))
+        Assert.Equal("¦B12#Hammer#1#3.50#6.00#A1#¦C7#Nails box#15#1.00#2.00#B2#", Stock())
+    End Sub
+
+    ''' <summary>Form7's "create invoice" for Ann Smith: Form8 is filled in and its button clicked (then closed if still open).</summary>
+    Private Sub Checkout(form As Form7)
         Click(form.Button3, dialog:=
             Sub(f)
                 Dim details = TryCast(f, Form8)
@@ -66,16 +79,63 @@ Public Class InvoiceTests
                 details.TextBox5.Text = "AB1 2CD"
                 details.TextBox6.Text = "0123"
                 details.TextBox7.Text = "Leave at door"
-                details.BeginInvoke(Sub() details.Button1.PerformClick())
+                details.BeginInvoke(
+                    Sub()
+                        details.Button1.PerformClick()
+                        details.Close()
+                    End Sub)
             End Sub)
-        Assert.Equal({"Invoice successfully created - Invoice number: 12000001"}, Said)
-        Assert.Equal(Invoice(12000001,
-                             "B12  Desc:  Hammer  Loc:A1      Unit Price:-6.00         No. Ordered: 2     =12.00",
-                             "C7  Desc:  Nails box  Loc:B2      Unit Price:-2.00         No. Ordered: 5     =10.00",
-                             "ORDER TOTAL COST= 22.00"),
-                     File.ReadAllText(Settings.newdirect & "12000001Invoice.txt"))
-        Assert.Equal("12000002", File.ReadAllText(Settings.newdirect & "NextInvoiceNo.txt"))
-        Assert.Equal("¦B12#Hammer#1#3.50#6.00#A1#¦C7#Nails box#15#1.00#2.00#B2#", Stock())
+    End Sub
+
+    <Fact>
+    Sub Option9TakesStockOfTheOrderedItemOnly()
+        NewShop("¦C1#Claw Hammer#4#5.00#9.00#A2#" & TwoItems)
+        Settings.numberofstockitems = 4
+        File.WriteAllText(Settings.newdirect & "NextInvoiceNo.txt", "12000001")
+        Dim form = Open(New Form7)
+        Assert.Equal(3, form.ListBox1.Items.Count)
+        form.ListBox1.SelectedIndex = 1
+        Click(form.Button1)
+        Checkout(form)
+        Assert.Equal("Invoice successfully created - Invoice number: 12000001", Said.Last)
+        Assert.Equal("¦C1#Claw Hammer#4#5.00#9.00#A2#¦B12#Hammer#2#3.50#6.00#A1#¦C7#Nails box#20#1.00#2.00#B2#", Stock())
+
+        form = OpenForm7()
+        File.WriteAllText(Settings.newdirect & "stock.txt", "¦C7#Nails box#20#1.00#2.00#B2#")
+        Checkout(form)
+        Assert.Equal("Invoice successfully created - Invoice number: 12000001", Said.Last)
+        Assert.Equal("¦C7#Nails box#20#1.00#2.00#B2#", Stock())
+
+        form = OpenForm7()
+        File.Delete(Settings.newdirect & "stock.txt")
+        Checkout(form)
+        Assert.Equal("Error reading file stock.txt - check it exists and not been deleted", Said.Last)
+        Assert.False(File.Exists(Settings.newdirect & "12000001Invoice.txt"))
+    End Sub
+
+    <Fact>
+    Sub Option9TakesNextNumberWhenInvoiceExists()
+        Dim form = OpenForm7()
+        SaveInvoice(12000001, Nails, "ORDER TOTAL COST= 5.50")
+        Checkout(form)
+        Assert.Equal("Invoice successfully created - Invoice number: 12000002", Said.Last)
+        Assert.Equal(Invoice(12000001, Nails, "ORDER TOTAL COST= 5.50"), File.ReadAllText(Settings.newdirect & "12000001Invoice.txt"))
+        Assert.StartsWith("12000002#", File.ReadAllText(Settings.newdirect & "12000002Invoice.txt"))
+        Assert.Equal("12000003", File.ReadAllText(Settings.newdirect & "NextInvoiceNo.txt"))
+    End Sub
+
+    <Fact>
+    Sub Option9ReportsLockedFiles()
+        Dim form = OpenForm7()
+        Locked(Settings.newdirect & "NextInvoiceNo.txt", Sub() Checkout(form))
+        Assert.Equal("Error saving next invoice number in file 'NextInvoiceNo.txt'", Said.Last)
+        Assert.False(File.Exists(Settings.newdirect & "12000001Invoice.txt"))
+        Assert.Equal(TwoItems, Stock())
+
+        form = OpenForm7()
+        Locked(Settings.newdirect & "stock.txt", Sub() Checkout(form))
+        Assert.StartsWith("Error saving file stock.txt", Said(Said.Count - 2))
+        Assert.Equal("Invoice successfully created - Invoice number: 12000001", Said.Last)
     End Sub
 
     <Fact>
@@ -127,19 +187,27 @@ Public Class InvoiceTests
         Assert.False(form.Button3.Visible)
     End Sub
 
-    ''' <summary>Option 11: Form9 with opt11flag set while it is open, as the menu does; gets the last invoice and commits a "Refund" of amount.</summary>
-    Private Sub Refund(amount As String)
+    ''' <summary>Option 11: Form9 with opt11flag set while it is open, as the menu does; gets the last invoice, then runs act.</summary>
+    Private Sub Adjusting(act As Action(Of Form9))
         NewShopWithInvoice()
         GlobalVariables.opt11flag = True
         Try
             Dim form = Open(New Form9 With {.Text = "Adjust cost of invoice , contact or special instruction details"})
             Click(form.Button1)
-            form.TextBox9.Text = "Refund"
-            form.TextBox10.Text = amount
-            Click(form.Button4)
+            act(form)
         Finally
             GlobalVariables.opt11flag = False
         End Try
+    End Sub
+
+    ''' <summary>Option 11 on the last invoice, committing a "Refund" of amount.</summary>
+    Private Sub Refund(amount As String)
+        Adjusting(
+            Sub(form)
+                form.TextBox9.Text = "Refund"
+                form.TextBox10.Text = amount
+                Click(form.Button4)
+            End Sub)
     End Sub
 
     <Fact>
@@ -149,6 +217,25 @@ Public Class InvoiceTests
         Assert.StartsWith("Invoice successfully updated", Said(0))
         Assert.Equal(Invoice(12000001, Hammers, Nails, "Refund = -10", "ORDER TOTAL COST= 15.50"),
                      File.ReadAllText(Settings.newdirect & "12000001Invoice.txt"))
+    End Sub
+
+    <Fact>
+    Sub Option11SavesNothingOverAnotherOrALockedInvoice()
+        Adjusting(
+            Sub(form)
+                form.TextBox1.Text = "12000099"
+                Click(form.Button1)
+                Click(form.Button4)
+                Assert.Equal("Invoice not found", Said.Last)
+                Assert.False(File.Exists(Settings.newdirect & "12000099Invoice.txt"))
+
+                form.TextBox1.Text = "12000001"
+                Click(form.Button1)
+                form.TextBox9.Text = "Refund"
+                form.TextBox10.Text = "-10"
+                Locked(Settings.newdirect & "12000001Invoice.txt", Sub() Click(form.Button4))
+            End Sub)
+        Assert.StartsWith("Error saving invoice", Said.Last)
     End Sub
 
     <Fact>

@@ -32,4 +32,27 @@ Public Class NewStockTests
         Assert.Equal(OneItem, Stock())
         Assert.Equal(1, Settings.numberofstockitems)
     End Sub
+
+    <Fact>
+    Sub Option2AddsNothingWhenStockFileCannotBeReadOrSaved()
+        Dim folder As String = NewShop(OneItem)
+        Locked(folder & "stock.txt",
+            Sub()
+                Dim locked As Form1 = Open(New Form1)
+                locked.TextBox2.Text = "Widget one" & vbCrLf
+                Click(locked.Button1)
+            End Sub)
+        Assert.StartsWith("Error reading or saving file stock.txt", Said.Last)
+        Assert.Equal(1, Settings.numberofstockitems)
+
+        File.Delete(folder & "stock.txt")
+        Dim missing As Form1 = Open(New Form1)
+        Click(missing.Button1)
+        Assert.Equal("No stock items were entered in desc field", Said.Last)
+        missing.TextBox2.Text = "Widget one" & vbCrLf
+        Click(missing.Button1)
+        Assert.StartsWith("Error reading or saving file stock.txt", Said.Last)
+        Assert.False(File.Exists(folder & "stock.txt"))
+        Assert.Equal(1, Settings.numberofstockitems)
+    End Sub
 End Class

@@ -33,6 +33,22 @@ Public Class ReplenishTests
     End Sub
 
     ''' <summary>
+    ''' Answers the dialogs of option 7's "order more": look is shown Form4, which then picks the saw,
+    ''' and Form5 orders 2 of it.
+    ''' </summary>
+    Private Shared Sub OrderTwoSaws(f As Form, Optional look As Action(Of Form4) = Nothing)
+        If TypeOf f Is Form5 Then
+            Finish(f, 0, "2")
+            Return
+        End If
+        Dim pick As Form4 = f
+        If look IsNot Nothing Then look(pick)
+        pick.ListBox1.SelectedIndex = 2
+        pick.Button1.PerformClick()
+        pick.BeginInvoke(Sub() pick.Button2.PerformClick())
+    End Sub
+
+    ''' <summary>
     ''' Shows form with ShowDialog as the menu does, for a form that closes itself in Load; True if
     ''' it did (else it is closed after five seconds).
     ''' </summary>
@@ -126,26 +142,82 @@ Public Class ReplenishTests
         Dim form As Form6 = Open(New Form6)
         Dim flagged As Boolean, refused As Integer = -1
         Click(form.Button1, AddressOf No,
-            Sub(f)
-                If TypeOf f Is Form5 Then
-                    Finish(f, 0, "2")
-                    Return
-                End If
-                Dim pick As Form4 = f
-                flagged = GlobalVariables.morestock
-                pick.ListBox1.SelectedIndex = 0
-                pick.Button1.PerformClick()
-                refused = pick.ListBox2.Items.Count
-                pick.ListBox1.SelectedIndex = 2
-                pick.Button1.PerformClick()
-                pick.BeginInvoke(Sub() pick.Button2.PerformClick())
-            End Sub)
+            Sub(f) OrderTwoSaws(f,
+                Sub(pick)
+                    flagged = GlobalVariables.morestock
+                    pick.ListBox1.SelectedIndex = 0
+                    pick.Button1.PerformClick()
+                    refused = pick.ListBox2.Items.Count
+                End Sub))
         Assert.True(flagged)
         Assert.Equal(0, refused)
         Assert.StartsWith("Additions to replenish stock order complete", Said.Last)
         Assert.Equal(HammerLine & SawLine, Order())
         Assert.Equal(2, form.ListBox1.Items.Count)
         Assert.False(GlobalVariables.morestock)
+    End Sub
+
+    <Fact>
+    Sub Option6And7ReportLockedOrderFile()
+        Dim folder As String = NewShop(ThreeItems)
+        File.WriteAllText(folder & "ReplenOrder.txt", "")
+        Locked(folder & "ReplenOrder.txt",
+            Sub()
+                Dim form As Form4 = Open(New Form4)
+                form.TextBox3.Text = "10"
+                Click(form.Button3)
+                form.ListBox1.SelectedIndex = 0
+                form.Button1.PerformClick()
+                Click(form.Button2, AddressOf No, Sub(f) Finish(f, 0, "5"))
+            End Sub)
+        Assert.Equal("Error saving replenish stock order file 'ReplenOrder.txt'", Said.Last)
+
+        File.WriteAllText(folder & "ReplenOrder.txt", HammerLine)
+        Locked(folder & "ReplenOrder.txt",
+            Sub()
+                Dim form As Form6 = Open(New Form6)
+                Click(form.Button1, AddressOf No, Sub(f) OrderTwoSaws(f))
+            End Sub)
+        Assert.Equal("Error saving replenish stock order file 'ReplenOrder.txt'", Said.Last)
+    End Sub
+
+    <Fact>
+    Sub Option7ChangesTheListedItemNotOneContainingIt()
+        Const ClawHammer As String = "¦C1#Claw Hammer#2#4.00#7.00#A2#"
+        Dim folder As String = NewShop(ClawHammer & ThreeItems)
+        Dim ClawLine As String = "¦C1#Claw Hammer#4.00#3#N#" & Day & "#"
+        File.WriteAllText(folder & "ReplenOrder.txt", ClawLine & HammerLine)
+        Dim form As Form6 = Open(New Form6)
+        form.ListBox1.SelectedIndex = 1
+        form.TextBox1.Text = "12"
+        Click(form.Button3)
+        Assert.Equal(ClawLine & HammerLine.Replace("#5#", "#12#"), Order())
+        form.ListBox1.SelectedIndex = 1
+        Click(form.Button2, AddressOf Yes)
+        Assert.Equal(ClawLine & HammerLine.Replace("#5#N#", "#12#Y#"), Order())
+        Assert.Equal(ClawHammer & ThreeItems.Replace("#Hammer#3#", "#Hammer#15#"), Stock())
+    End Sub
+
+    <Fact>
+    Sub Option7ChangesNothingWhenAFileCannotBeReadOrSaved()
+        Dim folder As String = NewShop(ThreeItems)
+        File.WriteAllText(folder & "ReplenOrder.txt", HammerLine & SawLine)
+        Dim form As Form6 = Open(New Form6)
+        form.ListBox1.SelectedIndex = 0
+        Locked(folder & "ReplenOrder.txt", Sub() Click(form.Button2, AddressOf Yes))
+        Assert.Equal("Error saving replen file", Said.Last)
+        Assert.Equal(ThreeItems, Stock())
+        File.WriteAllText(folder & "ReplenOrder.txt", HammerLine & SawLine)
+        form.ListBox1.SelectedIndex = 1
+        form.TextBox1.Text = "12"
+        Locked(folder & "ReplenOrder.txt", Sub() Click(form.Button3))
+        Assert.Equal("Error saving replen file", Said.Last)
+
+        File.WriteAllText(folder & "ReplenOrder.txt", HammerLine & SawLine)
+        File.Delete(folder & "stock.txt")
+        form.ListBox1.SelectedIndex = 0
+        Click(form.Button2, AddressOf Yes)
+        Assert.Equal("No stock found!", Said.Last)
     End Sub
 
     <Fact>

@@ -73,6 +73,16 @@ Public MustInherit Class ShopTest
         Answering(Sub() button.PerformClick(), answer, dialog)
     End Sub
 
+    ''' <summary>
+    ''' Runs act while file is open in another program that lets it be read but not written. Mono
+    ''' empties the file on a refused write, so tests check what the program does, not its text.
+    ''' </summary>
+    Protected Shared Sub Locked(file As String, act As Action)
+        Using New FileStream(file, FileMode.Open, FileAccess.Read, FileShare.Read)
+            act()
+        End Using
+    End Sub
+
     Protected Shared Function Yes(text As String) As DialogResult
         Return DialogResult.Yes
     End Function
