@@ -185,16 +185,16 @@ Public Class ReplenishTests
     Sub Option7ChangesTheListedItemNotOneContainingIt()
         Const ClawHammer As String = "¦C1#Claw Hammer#2#4.00#7.00#A2#"
         Dim folder As String = NewShop(ClawHammer & ThreeItems)
-        Dim ClawLine As String = "¦C1#Claw Hammer#4.00#3#N#" & Day & "#"
-        File.WriteAllText(folder & "ReplenOrder.txt", ClawLine & HammerLine)
+        Dim clawLine As String = "¦C1#Claw Hammer#4.00#3#N#" & Day & "#"
+        File.WriteAllText(folder & "ReplenOrder.txt", clawLine & HammerLine)
         Dim form As Form6 = Open(New Form6)
         form.ListBox1.SelectedIndex = 1
         form.TextBox1.Text = "12"
         Click(form.Button3)
-        Assert.Equal(ClawLine & HammerLine.Replace("#5#", "#12#"), Order())
+        Assert.Equal(clawLine & HammerLine.Replace("#5#", "#12#"), Order())
         form.ListBox1.SelectedIndex = 1
         Click(form.Button2, AddressOf Yes)
-        Assert.Equal(ClawLine & HammerLine.Replace("#5#N#", "#12#Y#"), Order())
+        Assert.Equal(clawLine & HammerLine.Replace("#5#N#", "#12#Y#"), Order())
         Assert.Equal(ClawHammer & ThreeItems.Replace("#Hammer#3#", "#Hammer#15#"), Stock())
     End Sub
 
