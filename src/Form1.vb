@@ -43,8 +43,8 @@ Public Class Form1
             ' contents plus the new records. StreamReader and StreamWriter both default to UTF-8,
             ' which lets ¦ read back the same way it was written. Using closes the file even when
             ' the write fails.
-            Using objReader As New IO.StreamWriter(FullPath)
-                objReader.Write(strData)
+            Using objWriter As New IO.StreamWriter(FullPath)
+                objWriter.Write(strData)
             End Using
             bAns = True
         Catch Ex As Exception

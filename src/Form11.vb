@@ -20,8 +20,8 @@ Public Class Form11
         Dim bAns As Boolean = False
         Try
             ' Using closes the file even when the write fails.
-            Using objReader As New StreamWriter(FullPath)
-                objReader.Write(strData)
+            Using objWriter As New StreamWriter(FullPath)
+                objWriter.Write(strData)
             End Using
             bAns = True
         Catch Ex As Exception

@@ -36,14 +36,14 @@ Public Class Form13
 
         Dim bAns As Boolean = False
 
-        Dim objReader As StreamWriter
+        Dim objWriter As StreamWriter
 
 
         Try
 
-            objReader = New StreamWriter(FullPath)
-            objReader.Write(strData)
-            objReader.Close()
+            objWriter = New StreamWriter(FullPath)
+            objWriter.Write(strData)
+            objWriter.Close()
             bAns = True
 
         Catch Ex As Exception

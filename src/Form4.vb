@@ -47,11 +47,11 @@ Public Class Form4
      As Boolean
 
         Dim bAns As Boolean = False
-        Dim objReader As StreamWriter
+        Dim objWriter As StreamWriter
         Try
-            objReader = New StreamWriter(FullPath)
-            objReader.Write(strData)
-            objReader.Close()
+            objWriter = New StreamWriter(FullPath)
+            objWriter.Write(strData)
+            objWriter.Close()
             bAns = True
         Catch Ex As Exception
             ErrInfo = Ex.Message

@@ -24,12 +24,12 @@ Public Class Form5
     Public Function SaveTextToFile(ByVal strData As String,
        ByVal FullPath As String, Optional ByRef ErrInfo As String = "") As Boolean
         Dim bAns As Boolean = False
-        Dim objReader As System.IO.StreamWriter
+        Dim objWriter As System.IO.StreamWriter
         Try
             ' This StreamWriter constructor replaces any existing file rather than appending.
-            objReader = New System.IO.StreamWriter(FullPath)
-            objReader.Write(strData)
-            objReader.Close()
+            objWriter = New System.IO.StreamWriter(FullPath)
+            objWriter.Write(strData)
+            objWriter.Close()
             bAns = True
         Catch Ex As Exception
             ErrInfo = Ex.Message

@@ -34,11 +34,11 @@ Public Class Form9
         ' This overwrites any existing file. On failure the result is False and ErrInfo holds the
         ' message.
         Dim bAns As Boolean = False
-        Dim objReader As IO.StreamWriter
+        Dim objWriter As IO.StreamWriter
         Try
-            objReader = New IO.StreamWriter(FullPath)
-            objReader.Write(strData)
-            objReader.Close()
+            objWriter = New IO.StreamWriter(FullPath)
+            objWriter.Write(strData)
+            objWriter.Close()
             bAns = True
         Catch Ex As Exception
             ErrInfo = Ex.Message
