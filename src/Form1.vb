@@ -65,13 +65,13 @@ Public Class Form1
         For iCount = 1 To 35
             ' 35 line breaks leave 36 lines, the last one empty. This is why Lines.Count - 1 is
             ' treated as the row count elsewhere.
-            Me.TextBox2.Text = Me.TextBox2.Text + Chr(13) + Chr(10)
-            Me.TextBox3.Text = Me.TextBox3.Text + "0" + Chr(13) + Chr(10)
-            Me.TextBox4.Text = Me.TextBox4.Text + "0.00" + Chr(13) + Chr(10)
-            Me.TextBox5.Text = Me.TextBox5.Text + "0.00" + Chr(13) + Chr(10)
+            Me.TextBox2.Text = Me.TextBox2.Text + vbCrLf
+            Me.TextBox3.Text = Me.TextBox3.Text + "0" + vbCrLf
+            Me.TextBox4.Text = Me.TextBox4.Text + "0.00" + vbCrLf
+            Me.TextBox5.Text = Me.TextBox5.Text + "0.00" + vbCrLf
             ' These hints are real text in the box. Unless the user clears them, they are saved as
             ' the shelf location of any row that has a description.
-            Me.TextBox6.Text = Me.TextBox6.Text + "e.g. A" + iCount.ToString() + Chr(13) + Chr(10)
+            Me.TextBox6.Text = Me.TextBox6.Text + "e.g. A" + iCount.ToString() + vbCrLf
 
         Next
 
@@ -137,7 +137,7 @@ Public Class Form1
         If ((Val(TextBox2.Lines.Count)) - 1) < 34 Then ' no extra lines entered so add empty ones in
             ' Add empty lines for stock desc flds in memory dataset
             For iCount = 0 To iCalc
-                TextBox2.Text = TextBox2.Text + Chr(13) + Chr(10)
+                TextBox2.Text = TextBox2.Text + vbCrLf
             Next
         End If
 
@@ -149,7 +149,7 @@ Public Class Form1
         If ((Val(TextBox3.Lines.Count)) - 1) < 34 Then ' no extra lines entered so add empty ones in
             ' Add empty lines for amount flds in memory dataset
             For iCount = 0 To iCalc
-                TextBox3.Text = TextBox3.Text + "0" + Chr(13) + Chr(10)
+                TextBox3.Text = TextBox3.Text + "0" + vbCrLf
             Next
         End If
 
@@ -159,7 +159,7 @@ Public Class Form1
         If ((Val(TextBox4.Lines.Count)) - 1) < 34 Then ' no extra lines entered so add empty ones in
             ' Add empty lines for replenish price flds in memory dataset
             For iCount = 0 To iCalc
-                TextBox4.Text = TextBox4.Text + "0" + Chr(13) + Chr(10)
+                TextBox4.Text = TextBox4.Text + "0" + vbCrLf
             Next
         End If
 
@@ -170,7 +170,7 @@ Public Class Form1
             ' Add empty lines for selling price flds in memory dataset
             For iCount = 0 To iCalc
                 ' Padded price rows hold "0", whereas Load fills them with "0.00".
-                TextBox5.Text = TextBox5.Text + "0" + Chr(13) + Chr(10)
+                TextBox5.Text = TextBox5.Text + "0" + vbCrLf
             Next
         End If
 
@@ -182,7 +182,7 @@ Public Class Form1
             For iCount = 0 To iCalc
                 ' The padding here is a single space rather than a hint, so these rows save the
                 ' default location.
-                TextBox6.Text = TextBox6.Text + " " + Chr(13) + Chr(10)
+                TextBox6.Text = TextBox6.Text + " " + vbCrLf
             Next
         End If
 
@@ -439,7 +439,7 @@ Public Class Form1
             If ((Val(TextBox1.Lines.Count)) - 1) < 34 Then ' no extra lines entered so add empty ones in
                 ' Add empty lines for stock code flds in memory dataset
                 For iCount = 0 To iCalc
-                    TextBox1.Text = TextBox1.Text + Chr(13) + Chr(10)
+                    TextBox1.Text = TextBox1.Text + vbCrLf
                 Next
             End If
 
@@ -566,7 +566,7 @@ Public Class Form1
         If (lign > 34) Then
             ' The caret moves to the start of the 35th line, just after the 34th line feed, which
             ' keeps typing inside the saved rows.
-            Me.TextBox1.SelectionStart = GetNthIndex(Me.TextBox1.Text, Chr(10), 34) + 1
+            Me.TextBox1.SelectionStart = GetNthIndex(Me.TextBox1.Text, vbLf, 34) + 1
 
         End If
 
@@ -614,7 +614,7 @@ Public Class Form1
         Dim lign As Integer = Me.TextBox2.GetLineFromCharIndex(s)
 
         If (lign > 34) Then
-            Me.TextBox2.SelectionStart = GetNthIndex(Me.TextBox2.Text, Chr(10), 34) + 1
+            Me.TextBox2.SelectionStart = GetNthIndex(Me.TextBox2.Text, vbLf, 34) + 1
 
         End If
 
@@ -651,7 +651,7 @@ Public Class Form1
         Dim lign As Integer = Me.TextBox3.GetLineFromCharIndex(s)
 
         If (lign > 34) Then
-            Me.TextBox3.SelectionStart = GetNthIndex(Me.TextBox3.Text, Chr(10), 34) + 1
+            Me.TextBox3.SelectionStart = GetNthIndex(Me.TextBox3.Text, vbLf, 34) + 1
 
         End If
 
@@ -665,7 +665,7 @@ Public Class Form1
         Dim iDiff As Integer = Nothing
         ' CR and LF must stay in the allowed list. Stripping them would merge all rows into one
         ' line.
-        Dim strChar As String = "1234567890 " & Chr(13) & Chr(10)
+        Dim strChar As String = "1234567890 " & vbCrLf
 
         For x As Integer = 0 To Me.TextBox3.Text.Length - 1
             strValue = Me.TextBox3.Text.Substring(x, 1)
@@ -689,7 +689,7 @@ Public Class Form1
         Dim lign As Integer = Me.TextBox4.GetLineFromCharIndex(s)
 
         If (lign > 34) Then
-            Me.TextBox4.SelectionStart = GetNthIndex(Me.TextBox4.Text, Chr(10), 34) + 1
+            Me.TextBox4.SelectionStart = GetNthIndex(Me.TextBox4.Text, vbLf, 34) + 1
 
         End If
 
@@ -702,7 +702,7 @@ Public Class Form1
 
         Dim iDiff As Integer = Nothing
         ' The dot is allowed here for prices. The count of dots is checked when saving.
-        Dim strChar As String = "1234567890. " & Chr(13) & Chr(10)
+        Dim strChar As String = "1234567890. " & vbCrLf
 
         For x As Integer = 0 To Me.TextBox4.Text.Length - 1
             strValue = Me.TextBox4.Text.Substring(x, 1)
@@ -726,7 +726,7 @@ Public Class Form1
         Dim lign As Integer = Me.TextBox5.GetLineFromCharIndex(s)
 
         If (lign > 34) Then
-            Me.TextBox5.SelectionStart = GetNthIndex(Me.TextBox5.Text, Chr(10), 34) + 1
+            Me.TextBox5.SelectionStart = GetNthIndex(Me.TextBox5.Text, vbLf, 34) + 1
 
         End If
 
@@ -738,7 +738,7 @@ Public Class Form1
         iCurrentPos = Me.TextBox5.SelectionStart
 
         Dim iDiff As Integer = Nothing
-        Dim strChar As String = "1234567890. " & Chr(13) & Chr(10)
+        Dim strChar As String = "1234567890. " & vbCrLf
 
         For x As Integer = 0 To Me.TextBox5.Text.Length - 1
             strValue = Me.TextBox5.Text.Substring(x, 1)
@@ -765,7 +765,7 @@ Public Class Form1
         Dim lign As Integer = Me.TextBox6.GetLineFromCharIndex(s)
 
         If (lign > 34) Then
-            Me.TextBox6.SelectionStart = GetNthIndex(Me.TextBox6.Text, Chr(10), 34) + 1
+            Me.TextBox6.SelectionStart = GetNthIndex(Me.TextBox6.Text, vbLf, 34) + 1
 
         End If
 

@@ -106,7 +106,7 @@ Public Class Form11
 
                     If My.Settings.firstrun Then   'test to see if this is the first time this program has been run
                         firstused = MsgBox("Please confirm this is the first time you've run this program to current data folder as it will create a blank new database in which to add stock", vbYesNo)
-                        If CDbl(firstused) = 6 Then
+                        If firstused = vbYes Then
                             datafromfile = ""
                             test11 = CStr(SaveTextToFile("12000001", My.Settings.newdirect & "NextInvoiceNo.txt", errmessage))
                             My.Settings.firstrun = False

@@ -248,9 +248,9 @@ Public Class Form8
             writeok = SaveTextToFile(outputstring, file1, errdata)
 
             If errdata = "" Then
-                MsgBox("Invoice successfully created - Invoice number: " & nextinvno, 48, "Information")
+                MsgBox("Invoice successfully created - Invoice number: " & nextinvno, vbExclamation, "Information")
             Else
-                MsgBox("Error saving invoice - Invoice number: " & nextinvno & " not created. Stock was already taken for this order, please adjust it (Opt 3 Main Menu)", 48, "Information")
+                MsgBox("Error saving invoice - Invoice number: " & nextinvno & " not created. Stock was already taken for this order, please adjust it (Opt 3 Main Menu)", vbExclamation, "Information")
             End If
             Me.Close()
         Else ' INVOICE FILE ALREADY EXISTS - TAKE NEXT INVOICE NUMBER
@@ -276,9 +276,9 @@ Public Class Form8
             ' Nor is an invoice written under a number that the number file was not advanced past.
             If errdata = "" Then writeok = SaveTextToFile(outputstring, file1, errdata)
             If errdata = "" Then
-                MsgBox("Invoice successfully created - Invoice number: " & nextinvno, 48, "Information")
+                MsgBox("Invoice successfully created - Invoice number: " & nextinvno, vbExclamation, "Information")
             Else
-                MsgBox("Error saving invoice - Invoice number: " & nextinvno & " not created. Stock was already taken for this order, please adjust it (Opt 3 Main Menu)", 48, "Information")
+                MsgBox("Error saving invoice - Invoice number: " & nextinvno & " not created. Stock was already taken for this order, please adjust it (Opt 3 Main Menu)", vbExclamation, "Information")
             End If
             Me.Close()
         End If
