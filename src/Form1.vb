@@ -126,15 +126,15 @@ Public Class Form1
         ' Validate data in this form to be added to stock file db....
 
         Dim iCalc As Integer
-        iNewStock = CInt(Val(TextBox2.Lines.Count - 1))
+        iNewStock = TextBox2.Lines.Count - 1
 
         ' Validate fields to be inputted are valid..........
         ' Add empty lines upto 34 to list views - textboxes
-        iCalc = CInt(33 - iNewStock)
+        iCalc = 33 - iNewStock
         ' This padding guarantees that Lines(0) to Lines(34) exist for the validation loop.
         ' Without it, indexing a short box throws. Example: with 10 lines, iNewStock is 9 and
         ' iCalc is 24, so 25 line breaks are added, giving 35 lines.
-        If ((Val(TextBox2.Lines.Count)) - 1) < 34 Then ' no extra lines entered so add empty ones in
+        If TextBox2.Lines.Count - 1 < 34 Then ' no extra lines entered so add empty ones in
             ' Add empty lines for stock desc flds in memory dataset
             For iCount = 0 To iCalc
                 TextBox2.Text = TextBox2.Text + vbCrLf
@@ -142,11 +142,11 @@ Public Class Form1
         End If
 
         ' Add empty lines upto 34 to list views - textboxes
-        iNewStock = CInt(Val(TextBox3.Lines.Count - 1))
+        iNewStock = TextBox3.Lines.Count - 1
         ' Here iCalc is one larger than for TextBox2, so these boxes end with one spare line. Only
         ' indices 0 to 34 are read.
-        iCalc = CInt(34 - iNewStock)
-        If ((Val(TextBox3.Lines.Count)) - 1) < 34 Then ' no extra lines entered so add empty ones in
+        iCalc = 34 - iNewStock
+        If TextBox3.Lines.Count - 1 < 34 Then ' no extra lines entered so add empty ones in
             ' Add empty lines for amount flds in memory dataset
             For iCount = 0 To iCalc
                 TextBox3.Text = TextBox3.Text + "0" + vbCrLf
@@ -154,9 +154,9 @@ Public Class Form1
         End If
 
         ' Add empty lines upto 34 to list views - textboxes
-        iNewStock = CInt(Val(TextBox4.Lines.Count - 1))
-        iCalc = CInt(34 - iNewStock)
-        If ((Val(TextBox4.Lines.Count)) - 1) < 34 Then ' no extra lines entered so add empty ones in
+        iNewStock = TextBox4.Lines.Count - 1
+        iCalc = 34 - iNewStock
+        If TextBox4.Lines.Count - 1 < 34 Then ' no extra lines entered so add empty ones in
             ' Add empty lines for replenish price flds in memory dataset
             For iCount = 0 To iCalc
                 TextBox4.Text = TextBox4.Text + "0" + vbCrLf
@@ -164,9 +164,9 @@ Public Class Form1
         End If
 
         ' Add empty lines upto 34 to list views - textboxes
-        iNewStock = CInt(Val(TextBox5.Lines.Count - 1))
-        iCalc = CInt(34 - iNewStock)
-        If ((Val(TextBox5.Lines.Count)) - 1) < 34 Then ' no extra lines entered so add empty ones in
+        iNewStock = TextBox5.Lines.Count - 1
+        iCalc = 34 - iNewStock
+        If TextBox5.Lines.Count - 1 < 34 Then ' no extra lines entered so add empty ones in
             ' Add empty lines for selling price flds in memory dataset
             For iCount = 0 To iCalc
                 ' Padded price rows hold "0", whereas Load fills them with "0.00".
@@ -175,9 +175,9 @@ Public Class Form1
         End If
 
         ' Add empty lines upto 34 to list views - textboxes
-        iNewStock = CInt(Val(TextBox6.Lines.Count - 1))
-        iCalc = CInt(34 - iNewStock)
-        If ((Val(TextBox6.Lines.Count)) - 1) < 34 Then ' no extra lines entered so add empty ones in
+        iNewStock = TextBox6.Lines.Count - 1
+        iCalc = 34 - iNewStock
+        If TextBox6.Lines.Count - 1 < 34 Then ' no extra lines entered so add empty ones in
             ' Add empty lines for shelf location flds in memory dataset
             For iCount = 0 To iCalc
                 ' The padding here is a single space rather than a hint, so these rows save the
@@ -191,7 +191,7 @@ Public Class Form1
         Dim strNewStockDesc As String
         Dim iDescLength As Integer = 34
         Dim strNewList As String = ""  ' save all new stock desc flds here
-        iDescLength = CInt(Val(TextBox2.Lines.Count) - 1)
+        iDescLength = TextBox2.Lines.Count - 1
         ' stop at max entries in desc fld allowed i.e 35
         If iDescLength > 34 Then
             iDescLength = 34
@@ -206,15 +206,15 @@ Public Class Form1
         For iCount = 0 To 34 ' loop thru stock descs flds read- validate each desc and qty field
             ' TextBox1 is not filled in Load or padded before this loop, so it can have fewer than
             ' 35 lines. Rows past its end are treated as having no code.
-            If (Val(TextBox1.Lines.Count) - 1) < iCount Then    ' if code not existing in txt fld then ignore
+            If TextBox1.Lines.Count - 1 < iCount Then    ' if code not existing in txt fld then ignore
                 strNewStockCode = ""
             Else
                 ' get stock code to check
-                strNewStockCode = TextBox1.Lines(iCount).ToString()
+                strNewStockCode = TextBox1.Lines(iCount)
                 strNewStockCode = strNewStockCode.Trim()
             End If
 
-            strNewStockDesc = TextBox2.Lines(iCount).ToString()
+            strNewStockDesc = TextBox2.Lines(iCount)
             strNewStockDesc = strNewStockDesc.Trim()
 
             ' check if stock code has no stock desc then not allowed ...........
@@ -229,18 +229,18 @@ Public Class Form1
             Dim chartotal As Integer
 
             ' stop user entering 'Sell at:' into a stock code (this is our delimeter)
-            If (strNewStockCode <> "" And strNewStockCode.ToString().IndexOf("Sell at:") > -1) Then
+            If (strNewStockCode <> "" And strNewStockCode.IndexOf("Sell at:") > -1) Then
                 MsgBox("Item " & (iCount + 1).ToString() & " cannot have a stock code containing chars 'Sell at:' (they are used by program as delimeters!)", vbExclamation, "Information")
                 ivalid = False
                 Exit For
             End If
-            If (strNewStockCode <> "" And strNewStockCode.ToString().IndexOf("   ") > -1) Then
+            If (strNewStockCode <> "" And strNewStockCode.IndexOf("   ") > -1) Then
                 MsgBox("Item " & (iCount + 1).ToString() & " cannot have more than 2 embedded spaces", vbExclamation, "Information")
                 ivalid = False
                 Exit For
             End If
             ' stock code cannot be the same as stock desc
-            If (strNewStockCode <> "" And strNewStockCode = CStr(TextBox2.Lines(iCount).ToString())) Then
+            If (strNewStockCode <> "" And strNewStockCode = TextBox2.Lines(iCount)) Then
                 MsgBox("Item " & (iCount + 1).ToString() & " cannot have a stock code same as stock description", vbExclamation, "Information")
                 ivalid = False
                 Exit For
@@ -250,40 +250,40 @@ Public Class Form1
 
 
             ' check for special chars in desc fields
-            If CStr(TextBox2.Lines(iCount).ToString()).IndexOf("-:-") > -1 Then
+            If TextBox2.Lines(iCount).IndexOf("-:-") > -1 Then
                 ' Stock code failures above and below leave the loop at once. Description, length
                 ' and price failures only clear ivalid, so one row can raise several messages and
                 ' the later rows are still checked.
                 MsgBox("Item " & (iCount + 1).ToString() & " cannot contain chars '-:-' (they are used by program as delimeters!)", vbExclamation, "Information")
                 ivalid = False
             End If
-            If CStr(TextBox2.Lines(iCount).ToString()).IndexOf("   ") > -1 Then
+            If TextBox2.Lines(iCount).IndexOf("   ") > -1 Then
                 MsgBox("Item " & (iCount + 1).ToString() & " cannot have more than 2 consecutive spaces", vbExclamation, "Information")
                 ivalid = False
             End If
 
-            If CStr(TextBox2.Lines(iCount).ToString()).IndexOf("---") > -1 Then
+            If TextBox2.Lines(iCount).IndexOf("---") > -1 Then
                 MsgBox("Item " & (iCount + 1).ToString() & " cannot have a description containing chars '---' (they are used by program as delimeters!)", vbExclamation, "Information")
                 ivalid = False
             End If
-            If CStr(TextBox2.Lines(iCount).ToString()).IndexOf("Sell at:") > -1 Then
+            If TextBox2.Lines(iCount).IndexOf("Sell at:") > -1 Then
                 MsgBox("Item " & (iCount + 1).ToString() & " cannot have a description containing chars 'Sell at:' (they are used by program as delimeters!)", vbExclamation, "Information")
                 ivalid = False
             End If
             ' end of chars exclusions
 
             ' check for special chars in stock code fields
-            If (strNewStockCode <> "" And strNewStockCode.ToString().IndexOf("---") > -1) Then
+            If (strNewStockCode <> "" And strNewStockCode.IndexOf("---") > -1) Then
                 MsgBox("Item " & (iCount + 1).ToString() & " cannot contain chars '---' (they are used by program as delimeters!)", vbExclamation, "Information")
                 ivalid = False
                 Exit For
             End If
-            If (strNewStockCode <> "" And strNewStockCode.ToString().IndexOf("   ") > -1) Then
+            If (strNewStockCode <> "" And strNewStockCode.IndexOf("   ") > -1) Then
                 MsgBox("Item " & (iCount + 1).ToString() & " cannot have more than 2 consecutive spaces", vbExclamation, "Information")
                 ivalid = False
                 Exit For
             End If
-            If (strNewStockCode <> "" And strNewStockCode.ToString().IndexOf("-:-") > -1) Then
+            If (strNewStockCode <> "" And strNewStockCode.IndexOf("-:-") > -1) Then
                 MsgBox("Item " & (iCount + 1).ToString() & " cannot  contain chars '-:-' (they are used by program as delimeters!)", vbExclamation, "Information")
                 ivalid = False
                 Exit For
@@ -292,13 +292,13 @@ Public Class Form1
             ' end of chars exclusions
 
             ' next is description length check validation applies to desc fields
-            If ((CStr(TextBox2.Lines(iCount).ToString)).Length > 50) Then
+            If TextBox2.Lines(iCount).Length > 50 Then
                 MsgBox("Item " & (iCount + 1).ToString() & " cannot have a description more than 50 characters", vbExclamation, "Information")
                 ivalid = False
             End If
             ' A blank row passes this check. A row that is not blank needs at least 4 characters,
             ' and leading and trailing spaces count towards that length.
-            If ((TextBox2.Lines(iCount).ToString)).Length < 4 And TextBox2.Lines(iCount).ToString.Trim() <> "" Then
+            If TextBox2.Lines(iCount).Length < 4 And TextBox2.Lines(iCount).Trim() <> "" Then
                 MsgBox("Item " & (iCount + 1).ToString() & " cannot have a description less than 4 characters", vbExclamation, "Information")
                 ivalid = False
             End If
@@ -312,13 +312,13 @@ Public Class Form1
 
             ' next is amount in stock validation ..............
 
-            If ((CStr(TextBox3.Lines(iCount).ToString)).Length > 6) Then
+            If TextBox3.Lines(iCount).Length > 6 Then
                 MsgBox("Item " & (iCount + 1).ToString() & " too many chars in amount in stock field", vbExclamation, "Information")
                 ivalid = False
             End If
 
             ' count decimals in replen field and sell field
-            Dim dcount4 = TextBox4.Lines(iCount).ToString()
+            Dim dcount4 = TextBox4.Lines(iCount)
             ' The text filter allows any number of dots, so a value with more than one decimal
             ' point is only caught here.
             chartotal = dcount4.Where(Function(c As Char) c = "."c).Count()
@@ -328,7 +328,7 @@ Public Class Form1
 
             End If
 
-            Dim dcount5 = TextBox5.Lines(iCount).ToString()
+            Dim dcount5 = TextBox5.Lines(iCount)
             chartotal = dcount5.Where(Function(c As Char) c = "."c).Count()
             If chartotal > 1 Then
                 MsgBox("Item " & (iCount + 1).ToString() & " Selling price field invalid", vbExclamation, "Information")
@@ -336,28 +336,28 @@ Public Class Form1
             End If
 
             ' validation for replen
-            If ((CStr(TextBox4.Lines(iCount).ToString)).Length > 9) Then
+            If TextBox4.Lines(iCount).Length > 9 Then
                 MsgBox("Item " & (iCount + 1).ToString() & " too many chars in replenish price field", vbExclamation, "Information")
                 ivalid = False
             End If
 
             ' validation for selling price 
-            If ((CStr(TextBox5.Lines(iCount).ToString)).Length > 9) Then
+            If TextBox5.Lines(iCount).Length > 9 Then
                 MsgBox("Item " & (iCount + 1).ToString() & " too many chars in selling price field", vbExclamation, "Information")
                 ivalid = False
             End If
 
             ' validation for store location
-            If ((CStr(TextBox6.Lines(iCount).ToString)).Length > 12) Then
+            If TextBox6.Lines(iCount).Length > 12 Then
                 MsgBox("Item " & (iCount + 1).ToString() & " too many chars in stock location field", vbExclamation, "Information")
                 ivalid = False
             End If
 
 
             ' Now to check if duplicates in this new save exist
-            If ivalid = True And (TextBox2.Lines(iCount).ToString.Trim().Length > 0 And CStr(TextBox2.Lines(iCount).ToString) <> "") Then
+            If ivalid = True And (TextBox2.Lines(iCount).Trim().Length > 0 And TextBox2.Lines(iCount) <> "") Then
                 ' get desc fld only
-                If strNewList.IndexOf("#" & TextBox2.Lines(iCount).ToString.Trim() & "#") > -1 Then
+                If strNewList.IndexOf("#" & TextBox2.Lines(iCount).Trim() & "#") > -1 Then
                     ' duplicate in newlist
                     MsgBox("There are duplicate stock descriptions in your list!", vbExclamation, "Information")
                     ivalid = False
@@ -366,9 +366,9 @@ Public Class Form1
 
             ' Updated next line to trim stock desc 
             ' added # in to hopefully speed up search 
-            If (TextBox2.Lines(iCount).ToString.Trim().Length > 0 And CStr(TextBox2.Lines(iCount).ToString) <> "") Then
+            If (TextBox2.Lines(iCount).Trim().Length > 0 And TextBox2.Lines(iCount) <> "") Then
                 ' add the screen 1 line
-                strNewList = strNewList + "#" + TextBox2.Lines(iCount).ToString.Trim() + "#"
+                strNewList = strNewList + "#" + TextBox2.Lines(iCount).Trim() + "#"
             End If
 
             '---------------------------------------------------------------------------------------------------------------------------------------
@@ -388,12 +388,12 @@ Public Class Form1
             End If
 
             ' next stage validate stock file ........
-            If ivalid = True And strErrInfo = "" And TextBox2.Lines(iCount).ToString.Trim().Length > 0 And CStr(TextBox2.Lines(iCount).ToString) <> "" Then
+            If ivalid = True And strErrInfo = "" And TextBox2.Lines(iCount).Trim().Length > 0 And TextBox2.Lines(iCount) <> "" Then
                 ' "#text#" matches any field with a # on each side. That covers descriptions,
                 ' amounts, prices and locations, not only descriptions. This check runs only while
                 ' ivalid is True and the file was read, so once any row fails, later rows are not
                 ' checked against the file.
-                iSearch = Contents.IndexOf("#" & TextBox2.Lines(iCount).ToString.Trim() & "#")
+                iSearch = Contents.IndexOf("#" & TextBox2.Lines(iCount).Trim() & "#")
                 If iSearch > -1 Then ' desc found in stock file
                     ' error match in file stock so cannot add stock item(s) as already exist
                     MsgBox("Item " & (iCount + 1).ToString() & " description entered is aleady present in desc or location field in database file", vbExclamation, "Information")
@@ -402,10 +402,10 @@ Public Class Form1
             End If
 
             ' Check desc field is not found as stock code in file stock
-            If ivalid = True And strErrInfo = "" And TextBox2.Lines(iCount).ToString.Trim().Length > 0 And CStr(TextBox2.Lines(iCount).ToString) <> "" Then
+            If ivalid = True And strErrInfo = "" And TextBox2.Lines(iCount).Trim().Length > 0 And TextBox2.Lines(iCount) <> "" Then
                 ' Every record opens with ¦ followed by the stock code and a #, so "¦text#" can
                 ' only match a stock code field.
-                iSearch = Contents.IndexOf("¦" & TextBox2.Lines(iCount).ToString.Trim() & "#")
+                iSearch = Contents.IndexOf("¦" & TextBox2.Lines(iCount).Trim() & "#")
                 If iSearch > -1 Then ' desc found as stock code in stock file
                     ' error match in file stock so cannot add stock item(s) as already exist
                     MsgBox("Item " & (iCount + 1).ToString() & " description entered is already present in stock code field in database file. Not allowed!", vbExclamation, "Information")
@@ -434,9 +434,9 @@ Public Class Form1
 
             ' The code box is padded only now, before the save loop reads TextBox1.Lines(iCount)
             ' for every row 0 to 34.
-            iNewStock = CInt(Val(TextBox1.Lines.Count - 1))
-            iCalc = CInt(34 - iNewStock)
-            If ((Val(TextBox1.Lines.Count)) - 1) < 34 Then ' no extra lines entered so add empty ones in
+            iNewStock = TextBox1.Lines.Count - 1
+            iCalc = 34 - iNewStock
+            If TextBox1.Lines.Count - 1 < 34 Then ' no extra lines entered so add empty ones in
                 ' Add empty lines for stock code flds in memory dataset
                 For iCount = 0 To iCalc
                     TextBox1.Text = TextBox1.Text + vbCrLf
@@ -450,20 +450,20 @@ Public Class Form1
             iNumNewItems = 0
 
             For iCount = 0 To 34
-                strNewStockCode2 = TextBox1.Lines(iCount).ToString().Trim()
-                strNewStockAmt2 = TextBox3.Lines(iCount).ToString().Trim()
+                strNewStockCode2 = TextBox1.Lines(iCount).Trim()
+                strNewStockAmt2 = TextBox3.Lines(iCount).Trim()
                 If strNewStockAmt2 = "" Then
                     strNewStockAmt2 = "0"
                 End If
-                strNewReplenPrice2 = TextBox4.Lines(iCount).ToString().Trim()
+                strNewReplenPrice2 = TextBox4.Lines(iCount).Trim()
                 If strNewReplenPrice2 = "" Then
                     strNewReplenPrice2 = "0.00"
                 End If
-                strNewSellingPrice2 = TextBox5.Lines(iCount).ToString().Trim()
+                strNewSellingPrice2 = TextBox5.Lines(iCount).Trim()
                 If strNewSellingPrice2 = "" Then
                     strNewSellingPrice2 = "0.00"
                 End If
-                strNewShelfLoc2 = TextBox6.Lines(iCount).ToString().Trim()
+                strNewShelfLoc2 = TextBox6.Lines(iCount).Trim()
 
                 ' Blank locations are saved as "e.g.A36". Padded location rows hold a single
                 ' space, which trims to empty and so gets this value.
@@ -473,7 +473,7 @@ Public Class Form1
 
                 ' A row is saved only when its description line is not blank. A code, amount or
                 ' price with no description is dropped.
-                If CStr(TextBox2.Lines(iCount).ToString()).Trim() <> "" Then
+                If TextBox2.Lines(iCount).Trim() <> "" Then
                     ' add to file stock (memory dataset only)...
                     iNumNewItems = iNumNewItems + 1
                     ' Each record is written as
@@ -482,7 +482,7 @@ Public Class Form1
                     ' "¦B12#Hammer#5#3.50#6.00#A1#". An empty code gives "¦#Hammer#...". The
                     ' TextChanged handlers strip #, ¦ and = from the text fields, so no value can
                     ' contain a separator.
-                    Contents = Contents + "¦" + strNewStockCode2 + "#" + TextBox2.Lines(iCount).ToString.Trim() + "#" & strNewStockAmt2 & "#" & strNewReplenPrice2 & "#" & strNewSellingPrice2 & "#" & strNewShelfLoc2 + "#"
+                    Contents = Contents + "¦" + strNewStockCode2 + "#" + TextBox2.Lines(iCount).Trim() + "#" & strNewStockAmt2 & "#" & strNewReplenPrice2 & "#" & strNewSellingPrice2 & "#" & strNewShelfLoc2 + "#"
                 End If
 
             Next iCount
@@ -514,17 +514,17 @@ Public Class Form1
                 My.Settings.Save()
                 Dim response As String
 
-                response = MsgBox(CStr(iNumNewItems) & " stock item(s) added to database file - Printout these new items?", vbYesNo)
+                response = MsgBox(iNumNewItems & " stock item(s) added to database file - Printout these new items?", vbYesNo)
                 If response = vbYes Then
                     ' printout
                     Dim mytext As String
-                    mytext = "List of " & CStr(iNumNewItems) & " new stock item(s) added to database" & Environment.NewLine & Environment.NewLine
+                    mytext = "List of " & iNumNewItems & " new stock item(s) added to database" & Environment.NewLine & Environment.NewLine
                     Dim textPrinter As TextPrint
                     For iCount = 0 To 34
-                        strNewStockCode2 = TextBox1.Lines(iCount).ToString().Trim()
-                        If CStr(TextBox2.Lines(iCount).ToString()).Trim() <> "" Then
+                        strNewStockCode2 = TextBox1.Lines(iCount).Trim()
+                        If TextBox2.Lines(iCount).Trim() <> "" Then
                             ' add the item to the printout text
-                            mytext = mytext & "St Code: " & strNewStockCode2 & Environment.NewLine & "  Desc: " & TextBox2.Lines(iCount).ToString() & "  Num in stock:  " & TextBox3.Lines(iCount).ToString() & "  Replen price: " & TextBox4.Lines(iCount).ToString() & "  Sell price: " & TextBox5.Lines(iCount).ToString() & "  Loc: " & TextBox6.Lines(iCount).ToString() & " " & Environment.NewLine
+                            mytext = mytext & "St Code: " & strNewStockCode2 & Environment.NewLine & "  Desc: " & TextBox2.Lines(iCount) & "  Num in stock:  " & TextBox3.Lines(iCount) & "  Replen price: " & TextBox4.Lines(iCount) & "  Sell price: " & TextBox5.Lines(iCount) & "  Loc: " & TextBox6.Lines(iCount) & " " & Environment.NewLine
 
                         End If
 
