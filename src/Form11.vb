@@ -70,7 +70,6 @@ Public Class Form11
 
         Dim datafromfile As String = ""
         Dim errmessage As String = ""
-        Dim testwrite As String = ""
         Dim flen As Integer = TextBox2.Text.Length
         'first check name ends in "\" and is > 3 chars
         Dim newfile As String = ""
@@ -80,7 +79,7 @@ Public Class Form11
             If Mid$(TextBox2.Text, flen) = "\" Then
                 newfile &= TextBox2.Text.Trim
                 test = newfile & "TESTOPTION12.txt"
-                testwrite = CStr(SaveTextToFile("TEST", test, errmessage))
+                SaveTextToFile("TEST", test, errmessage)
                 datafromfile = GetFileContents(test, errmessage)
 
                 If errmessage = "" And datafromfile = "TEST" Then
@@ -102,13 +101,12 @@ Public Class Form11
                         My.Settings.Save()
                     End If
                     Dim firstused As String = ""
-                    Dim test11 As String = ""
 
                     If My.Settings.firstrun Then   'test to see if this is the first time this program has been run
                         firstused = MsgBox("Please confirm this is the first time you've run this program to current data folder as it will create a blank new database in which to add stock", vbYesNo)
                         If firstused = vbYes Then
                             datafromfile = ""
-                            test11 = CStr(SaveTextToFile("12000001", My.Settings.newdirect & "NextInvoiceNo.txt", errmessage))
+                            SaveTextToFile("12000001", My.Settings.newdirect & "NextInvoiceNo.txt", errmessage)
                             My.Settings.firstrun = False
                             My.Settings.Save()
                         Else
@@ -118,7 +116,7 @@ Public Class Form11
                         datafromfile = GetFileContents(My.Settings.newdirect & "stock.txt", errmessage)
                     End If
                     If errmessage = "" Then
-                        testwrite = CStr(SaveTextToFile(datafromfile, My.Settings.newdirect & "stock.txt", errmessage))
+                        SaveTextToFile(datafromfile, My.Settings.newdirect & "stock.txt", errmessage)
                         My.Settings.numberofstockitems = datafromfile.Where(Function(c) c = "¦"c).Count
                         My.Settings.Save()
                     Else

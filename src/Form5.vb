@@ -64,7 +64,7 @@ Public Class Form5
                     ' The item is reinserted at this index so the list keeps its order.
                     tempvar = ListBox1.Items.IndexOf(ListBox1.SelectedItem)
                     posn = ListBox1.SelectedIndex
-                    tmpstring = CType(Me.ListBox1.SelectedItem, String)
+                    tmpstring = Me.ListBox1.SelectedItem
                     If Int32.TryParse(TextBox1.Text, ordnum) Then
                         ' Round-tripping through Integer drops leading zeros, e.g. "007" is stored
                         ' as "7".
@@ -151,7 +151,7 @@ Public Class Form5
 
                 foundone = True
             Else
-                MsgBox("Item " & CStr(idx + 1) & " number of new stock not set")
+                MsgBox("Item " & (idx + 1) & " number of new stock not set")
                 foundone = False
                 Exit For
             End If

@@ -226,7 +226,7 @@ Public Class Form7
                 preceedingtext = preceedingtext.Replace("-:-", " Desc:")
 
                 ' POPULATION FULL TEXT AS NOT YET MISSED OUT DESCRIPTION IN COLUMN ONE
-                my_unreadablelist(CInt(x) - 1) = beforearrows
+                my_unreadablelist(x - 1) = beforearrows
                 beforearrows = beforearrows.Replace("-:-", "    ")
                 beforearrows = beforearrows.Replace("---", "    ")
                 ListBox1.Items.Add(preceedingtext)

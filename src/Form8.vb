@@ -148,7 +148,7 @@ Public Class Form8
             Exit Sub
         End If
         Dim work3 As String = ""
-        Dim work4 As String = ""
+        Dim work4 As Integer = 0
         For i As Integer = 0 To (ListBox1.Items.Count - 1)
             outputstring = outputstring & ListBox1.Items.Item(i) & "#"
             workedit = ListBox1.Items.Item(i)
@@ -178,9 +178,9 @@ Public Class Form8
                 ' while IndexOf is 0-based, so work3 starts on the '#' before the description, and
                 ' work9 keeps everything before the description, including that '#'.
                 work4 = stock.IndexOf("#" & work12 & "#") + 1  ' Stock file = stock
-                If CInt(work4) = 0 Then Continue For
-                work3 = Mid(stock, CInt(work4))
-                work9 = (Mid(stock, 1, CInt(work4)))
+                If work4 = 0 Then Continue For
+                work3 = Mid(stock, work4)
+                work9 = Mid(stock, 1, work4)
 
                 ' The first '#' is the one just before the description. Adding 2 turns its 0-based
                 ' index into the 1-based position after it.
@@ -191,11 +191,11 @@ Public Class Form8
                 doldstrip1 = work3.IndexOf("#") ' STRIP TO NEXT POSITION
                 doldstrip1 = doldstrip1 + 2
                 work3 = Mid(work3, doldstrip1)
-                work4 = CStr(work3.IndexOf("#"))
-                work8 = Mid(work3, 1, CInt(work4))
-                ' work4 is a String, and String + Integer adds numerically here, so this skips
-                ' past the '#' after the count. work10 keeps the rest of the stock text unchanged.
-                work3 = Mid(work3, CInt(work4 + 2))
+                work4 = work3.IndexOf("#")
+                work8 = Mid(work3, 1, work4)
+                ' This skips past the '#' after the count. work10 keeps the rest of the stock text
+                ' unchanged.
+                work3 = Mid(work3, work4 + 2)
                 work10 = work3
                 '
                 Dim number3 As Integer
@@ -204,10 +204,7 @@ Public Class Form8
                 If Integer.TryParse(work8, number3) Then ' number3 - stock in file
 
                 End If
-                Dim number4 As Integer
-                If Integer.TryParse(CStr(work14), number4) Then
-                    newstocklevel = number3 - number4 ' NO. ORDERED
-                End If
+                newstocklevel = number3 - work14 ' NO. ORDERED
 
                 If newstocklevel < 0 Then
                     picreject = newstocklevel * -1
