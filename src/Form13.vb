@@ -67,23 +67,17 @@ Public Class Form13
         Dim strFile As String
         Dim n As Integer = 0
         Dim m As Integer = 0
-        Dim RecLine As String = ""
         Dim TempLine As String = ""
         Dim TempChar As String
         Dim TempChar1 As String = ""
-        Dim numLinesOfItems As Integer = 0
-        Dim TempLine1 As String = ""
 
         ListBox1.Items.Clear()
         Dim answer As String
         Dim answer1 As String
-        Dim FourDigits() As String
-        Dim q As Integer = 0
         Dim answer2 As Integer = 0
         Dim tempInd As String = ""
         Dim tempCost As String = ""
         Dim tempLine2 As String = ""
-        Dim tempDate As String
 
 
         ' ErrMsg must start empty, because GetFileContents only writes it on failure and success
@@ -104,8 +98,6 @@ Public Class Form13
 
         '  answer2 is now the number of the last invoice allocated
 
-        q = 0
-
         ' Walks back from the last invoice number, newest first, over at most 200 files. If
         ' NextInvoiceNo.txt could not be read or parsed, answer2 stays 0 and the walk starts at 0.
         For n = answer2 To answer2 - 199 Step -1
@@ -115,8 +107,6 @@ Public Class Form13
             'strFile contains filename of next invoice file to open so open it and read contents
             'Contents1 receives any error message from reading this file
             Contents = GetFileContents(strFile, Contents1)
-            Dim x As Boolean
-            x = False
             If Contents1 = "" Then
                 'no error when attempting to open file
             Else

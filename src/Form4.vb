@@ -63,7 +63,6 @@ Public Class Form4
 
         Dim fromfile As String = ""
         Dim errfromfile As String = ""
-        Dim statusfromfile As String = ""
 
         'This form will create a new warehouse restock order
 
@@ -117,12 +116,8 @@ Public Class Form4
         ListBox1.Items.Clear()
         Dim tempparam As Integer = 1
         Dim templine As String = ""
-        Dim temppline2 As String = ""
-        Dim temparse As String = ""
 
-        Dim fromfile As String = ""
         Dim errfromfile As String = ""
-        Dim statusfromfile As String = ""
 
 
         templine = GetFileContents(My.Settings.newdirect & "stock.txt", errfromfile)
@@ -292,12 +287,10 @@ Public Class Form4
 
         Dim tempparam As Integer = 1
         Dim templine As String = ""
-        Dim templine2 As String = ""
         Dim destemp As String = ""
 
         Dim fromfile As String = ""
         Dim errfromfile As String = ""
-        Dim statusfromfile As String = ""
 
 
         fromfile = GetFileContents(My.Settings.newdirect & "stock.txt", errfromfile)
@@ -309,9 +302,6 @@ Public Class Form4
 
             Dim posrep As Integer = 0
             Dim lenrep As Integer = 0
-            Dim permittedtosearch As Integer = 0
-            Dim temppermittedtosearch As Integer = 0
-            Dim tempnottobeinresults As Integer = 0
             Dim hashtemp As String = ""
 
             reststock = fromfile

@@ -210,10 +210,8 @@ Public Class Form6
     Sub poplist_replen()
         ListBox1.Items.Clear()
         Dim line As String
-        Dim xy As Integer = 1
         Dim result2 As String = ""
         Dim ErrorBuilder2 As String = ""
-        Dim ErrorBuilder As String = ""
         result2 = GetFileContents(My.Settings.newdirect & "ReplenOrder.txt", ErrorBuilder2)
         Dim a As String
         Dim b As String
@@ -372,13 +370,11 @@ Public Class Form6
 
 
         Dim result As String = ""
-        Dim itemselected As Integer = 0
         Dim descstring As String
         Dim result2 As String = ""
         Dim ErrorBuilder2 As String = ""
         Dim stocklength1 As Integer
         Dim stocklength As Integer = 0
-        Dim stocklength32 As Integer = 0
         Dim stockcode2 As String = ""
         Dim extract As Integer = 0
         Dim stocklength2 As Integer
@@ -400,7 +396,6 @@ Public Class Form6
                 ' TextBox1 keeps at least one space inside this window. If parsing fails, extract
                 ' stays 0.
                 stockcode2 = Mid(descstring, stocklength2 + 17, 8)
-                itemselected = ListBox1.SelectedIndex
 
 
                 If Integer.TryParse(stockcode2, extract) Then
@@ -410,7 +405,6 @@ Public Class Form6
                 'now you have the actual selected item and index
                 stocklength22 = 0
                 stocklength = 0
-                stocklength32 = 0
                 stock = result2
                 Dim orderid As Integer
                 ' "-:-" is 3 characters, so +4 turns the 0-based index into the 1-based position
@@ -537,7 +531,6 @@ Public Class Form6
                                         descstring = ListBox1.SelectedItem
                                         stocklength2 = descstring.IndexOf("Number ordered:-")
                                         stockcode2 = Mid(descstring, stocklength2 + 17, 8)
-                                        itemselected = ListBox1.SelectedIndex
 
 
                                         If Integer.TryParse(stockcode2, extract) Then
@@ -547,7 +540,6 @@ Public Class Form6
                                         'now you have the actual selected item and index
                                         stocklength22 = 0
                                         stocklength = 0
-                                        stocklength32 = 0
                                         stock = result2
                                         orderid = descstring.IndexOf("-:-")
                                         orderid = orderid + 4
@@ -627,14 +619,12 @@ Public Class Form6
 
     Private Sub Button3_Click(sender As Object, e As EventArgs) Handles Button3.Click
         ' check if increment allowed 
-        Dim itemselected As Integer = 0
         Dim descstring As String
         Dim result As String
         Dim stocklength1 As Integer
         Dim end1 As String = ""
         Dim result3 As String
         Dim stocklength As Integer = 0
-        Dim stocklength32 As Integer = 0
         Dim stockcode2 As String
         Dim extract As Integer = 0
         Dim stocklength2 As Integer
@@ -654,7 +644,6 @@ Public Class Form6
                 descstring = ListBox1.SelectedItem
                 stocklength2 = descstring.IndexOf("Number ordered:-")
                 stockcode2 = Mid(descstring, stocklength2 + 17, 8)
-                itemselected = ListBox1.SelectedIndex
                 end1 = TextBox1.Text.Trim()
 
                 If Integer.TryParse(stockcode2, extract) Then
@@ -664,7 +653,6 @@ Public Class Form6
                 'now you have the actual selected item and index
                 stocklength22 = 0
                 stocklength = 0
-                stocklength32 = 0
                 stock = result
                 Dim orderid As Integer
                 orderid = descstring.IndexOf("-:-")

@@ -33,8 +33,6 @@ Public Class Form7
     Sub Form7_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
 
         jtsearch = False
-        Dim mystring As String = ""
-        Dim myerrorbox As String = ""
 
         Me.WindowState = FormWindowState.Maximized
         poplistbox1()
@@ -47,7 +45,6 @@ Public Class Form7
         Dim posofunitprice As Integer = 0
         Dim thetext2 As String = ""
         Dim numberordered As Integer
-        Dim thetext3 As String = ""
         Dim orderedcost As Decimal = 0.0
         Dim unitprice As Decimal = 0.0
 
@@ -94,7 +91,6 @@ Public Class Form7
     End Sub
     Sub poplistbox1()
         ListBox1.Items.Clear()
-        Dim test1 As String
         Dim count1 As Integer = 1
         Dim preceedingtext As String = ""
         Dim yy As String = ""
@@ -112,7 +108,6 @@ Public Class Form7
             Dim arrowposition As Integer
             Dim posofnextbit As Integer
             Dim rawlinefromfile As String = ""
-            Dim processedlineforarray As String = ""
             rawlinefromfile = thestockdirect
             ' The number of records read is the number of "¦" in the file, so a setting that has
             ' fallen out of step with the file cannot run past its end.
@@ -148,8 +143,6 @@ Public Class Form7
 
 
                 beforearrows = beforearrows + " -:-  " + firstprojbit
-
-                test1 = beforearrows
 
                 ' get location into yy preceeded by str with code num
                 arrowposition = posofnextbit + 2
@@ -207,7 +200,6 @@ Public Class Form7
                 posofnextbit = firstprojbit.IndexOf("#")  ' hash search
                 firstprojbit = Mid(firstprojbit, 1, posofnextbit)
                 beforearrows = beforearrows + "       Sell at:-" + firstprojbit + " "
-                test1 = test1 + "    Unit Price:-" + firstprojbit + " "
                 preceedingtext = preceedingtext + "    Unit Price:-" + firstprojbit + " "
 
                 arrowposition = posofnextbit + 2
@@ -218,10 +210,6 @@ Public Class Form7
                 beforearrows = beforearrows + "    LOCATED AT:-" + firstprojbit
                 preceedingtext = "  Loc:" + firstprojbit.Trim + "  " + preceedingtext
                 preceedingtext = yy + preceedingtext
-
-                test1 = test1.Replace("-:-", "    ")
-
-                test1 = test1.Replace("---", "    ")
 
                 preceedingtext = preceedingtext.Replace("-:-", " Desc:")
 

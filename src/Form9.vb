@@ -84,7 +84,6 @@ Public Class Form9
         'set default invoice number
         Dim DirFile As String = ""
         Dim IErrInfo As String = ""
-        Dim InvToSet As String
         Dim nextinvnoint As Integer
         ' The last invoice created is one less than the number held in NextInvoiceNo.txt.
         ' newdirect is joined directly to file names, so it must end with a path separator.
