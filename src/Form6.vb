@@ -227,7 +227,7 @@ Public Class Form6
             a = ""
             b = ""
             Dim stock As String = ""
-            Dim numberordered1 As String = ""
+            Dim costtxt As String = ""
             Dim numberorderedcost As Decimal = 0
             Dim numberorderedtxt As String = ""
             Dim numberordered2 As Integer = 0
@@ -301,7 +301,7 @@ Public Class Form6
                 If count2 > 5 Then
                     stock = stock & ""
                 End If
-                numberordered1 = stock
+                costtxt = stock
                 ' The cost goes in front, so every list line starts with it. Button1_Click skips
                 ' the first 8 characters on that basis.
                 b = stock + b
@@ -334,7 +334,7 @@ Public Class Form6
                 ListBox1.Items.Add(line)
                 ' calculate total cost so far; a line that does not parse costs 0
                 total = 0
-                If Decimal.TryParse(numberordered1, numberorderedcost) Then
+                If Decimal.TryParse(costtxt, numberorderedcost) Then
 
 
                     If Integer.TryParse(numberorderedtxt, numberordered2) Then
@@ -375,12 +375,12 @@ Public Class Form6
         Dim ErrorBuilder2 As String = ""
         Dim stocklength1 As Integer
         Dim stocklength As Integer = 0
-        Dim stockcode2 As String = ""
+        Dim numberordered As String = ""
         Dim extract As Integer = 0
         Dim stocklength2 As Integer
-        Dim stockcode, midtrim As String
+        Dim stockcode, textbefore As String
         Dim stocklength22 As Integer
-        Dim startstockcode As String
+        Dim textafter As String
         Dim stock As String = "¦"
         Dim result4 As String = ""
         ' check if order exists 
@@ -395,12 +395,12 @@ Public Class Form6
                 ' trailing spaces, and TryParse accepts those spaces. The 7-character limit on
                 ' TextBox1 keeps at least one space inside this window. If parsing fails, extract
                 ' stays 0.
-                stockcode2 = Mid(descstring, stocklength2 + 17, 8)
+                numberordered = Mid(descstring, stocklength2 + 17, 8)
 
 
-                If Integer.TryParse(stockcode2, extract) Then
-                    stockcode2 = extract.ToString()
-                    stockcode2 = stockcode2.Trim()
+                If Integer.TryParse(numberordered, extract) Then
+                    numberordered = extract.ToString()
+                    numberordered = numberordered.Trim()
                 End If
                 'now you have the actual selected item and index
                 stocklength22 = 0
@@ -440,31 +440,31 @@ Public Class Form6
                 ' back into its own field. For example, with "¦X#AB12#2.50#10#N#d#" the key AB12
                 ' starts at 1-based position 4, so 4 + 4 (key) + 4 (cost) = 12. The prefix is then
                 ' "¦X#AB12#2.50" followed by "#10#".
-                midtrim = Mid(result2, 1, stocklength22) + "#" + stockcode2 + "#"
-                startstockcode = Mid(result2, stocklength22 + 1)
-                stock = startstockcode
+                textbefore = Mid(result2, 1, stocklength22) + "#" + numberordered + "#"
+                textafter = Mid(result2, stocklength22 + 1)
+                stock = textafter
 
                 ' Skips the '#' before number ordered and then the number itself. This leaves
-                ' startstockcode starting at the Y/N received flag.
+                ' textafter starting at the Y/N received flag.
                 stocklength = stock.IndexOf("#")
                 stocklength = stocklength + 2
                 stock = Mid(stock, stocklength)
                 stocklength = stock.IndexOf("#")
                 stocklength = stocklength + 2
                 stock = Mid(stock, stocklength)
-                startstockcode = stock
-                Dim result22222222 As String
+                textafter = stock
+                Dim answer As String
 
-                If Mid(startstockcode, 1, 1) = "Y" Then
+                If Mid(textafter, 1, 1) = "Y" Then
 
                     MsgBox("This item is already marked as received!")
                 End If
-                If Mid(startstockcode, 1, 1) = "N" Then
-                    result22222222 = MsgBox("Please confirm this item has been FULLY received else use button below to change number ordered before marking as received", MsgBoxStyle.YesNo)
-                    If result22222222 = vbYes Then
+                If Mid(textafter, 1, 1) = "N" Then
+                    answer = MsgBox("Please confirm this item has been FULLY received else use button below to change number ordered before marking as received", MsgBoxStyle.YesNo)
+                    If answer = vbYes Then
                         ' Rewrites the whole order file with this record's flag set to Y. The
                         ' stock increase below is a separate write to stock.txt.
-                        result = SaveTextToFile((midtrim + "Y" + Mid(startstockcode, 2)), My.Settings.newdirect & "ReplenOrder.txt", ErrorBuilder2)
+                        result = SaveTextToFile((textbefore + "Y" + Mid(textafter, 2)), My.Settings.newdirect & "ReplenOrder.txt", ErrorBuilder2)
                         If ErrorBuilder2 <> "" Then
                             MsgBox("Error saving replen file")
                             Exit Sub
@@ -479,7 +479,7 @@ Public Class Form6
                             stock = ee
                             ' In stock.txt the field straight after the key holds the amount in
                             ' stock. The key is found as a whole field, between two '#', and the
-                            ' '#' index + 2 is its 1-based start. midtrim keeps everything up to
+                            ' '#' index + 2 is its 1-based start. textbefore keeps everything up to
                             ' and including the '#' after the key.
                             stocklength = stock.IndexOf("#" + stockcode + "#")
                             If stocklength > -1 Then
@@ -488,27 +488,23 @@ Public Class Form6
                                 stock = Mid(ee, stocklength)
                                 stocklength = stock.IndexOf("#")
                                 stocklength22 = stocklength22 + stocklength
-                                midtrim = Mid(ee, 1, stocklength22)
-                                startstockcode = Mid(ee, stocklength22 + 1)
+                                textbefore = Mid(ee, 1, stocklength22)
+                                textafter = Mid(ee, stocklength22 + 1)
 
-                                stocklength = startstockcode.IndexOf("#")
-                                stock = Mid(startstockcode, 1, stocklength)
-                                Dim enerercounterupdate As Integer
-                                Dim enerercounterupdate2 As String
-                                ' If the stored amount does not parse, enerercounterupdate is 0,
-                                ' so the amount written is the ordered number alone.
-                                If Integer.TryParse(stock, enerercounterupdate) Then
-                                    enerercounterupdate2 = enerercounterupdate.ToString()
-                                    enerercounterupdate2 = enerercounterupdate2.Trim()
-                                End If
+                                stocklength = textafter.IndexOf("#")
+                                stock = Mid(textafter, 1, stocklength)
+                                Dim amountinstock As Integer
+                                ' If the stored amount does not parse, amountinstock is 0, so the
+                                ' amount written is the ordered number alone.
+                                Integer.TryParse(stock, amountinstock)
                                 ' Adds the ordered number read from the list line, e.g. 25 in
                                 ' stock plus 10 ordered is written back as 35.
-                                enerercounterupdate = enerercounterupdate + extract
-                                startstockcode = enerercounterupdate.ToString() + Mid(startstockcode, stocklength + 1)
-                                result4 = SaveTextToFile((midtrim + startstockcode), My.Settings.newdirect & "stock.txt", ErrorBuilder2)
+                                amountinstock = amountinstock + extract
+                                textafter = amountinstock.ToString() + Mid(textafter, stocklength + 1)
+                                result4 = SaveTextToFile((textbefore + textafter), My.Settings.newdirect & "stock.txt", ErrorBuilder2)
                                 poplist_replen()
                                 If ErrorBuilder2 = "" Then
-                                    MsgBox("Item marked as received and  " + stockcode2 + " added to stock for this item in database file", MsgBoxStyle.Exclamation, "Information")
+                                    MsgBox("Item marked as received and  " + numberordered + " added to stock for this item in database file", MsgBoxStyle.Exclamation, "Information")
                                 Else
                                     MsgBox("Item marked as received but error saving stock.txt - please manually adjust amount in stock for this item", MsgBoxStyle.Exclamation, "Information")
                                 End If
@@ -530,12 +526,12 @@ Public Class Form6
                                     If ListBox1.SelectedIndex > -1 Then
                                         descstring = ListBox1.SelectedItem
                                         stocklength2 = descstring.IndexOf("Number ordered:-")
-                                        stockcode2 = Mid(descstring, stocklength2 + 17, 8)
+                                        numberordered = Mid(descstring, stocklength2 + 17, 8)
 
 
-                                        If Integer.TryParse(stockcode2, extract) Then
-                                            stockcode2 = extract.ToString()
-                                            stockcode2 = stockcode2.Trim()
+                                        If Integer.TryParse(numberordered, extract) Then
+                                            numberordered = extract.ToString()
+                                            numberordered = numberordered.Trim()
                                         End If
                                         'now you have the actual selected item and index
                                         stocklength22 = 0
@@ -559,9 +555,9 @@ Public Class Form6
                                             stocklength22 = stocklength22 + stocklength
                                         Next
                                         stocklength22 = stocklength22 - stocklength
-                                        midtrim = Mid(result2, 1, stocklength22) + "#" + stockcode2 + "#"
-                                        startstockcode = Mid(result2, stocklength22 + 1)
-                                        stock = startstockcode
+                                        textbefore = Mid(result2, 1, stocklength22) + "#" + numberordered + "#"
+                                        textafter = Mid(result2, stocklength22 + 1)
+                                        stock = textafter
 
                                         stocklength = stock.IndexOf("#")
                                         stocklength = stocklength + 2
@@ -569,8 +565,8 @@ Public Class Form6
                                         stocklength = stock.IndexOf("#")
                                         stocklength = stocklength + 2
                                         stock = Mid(stock, stocklength)
-                                        startstockcode = stock
-                                        If Mid(startstockcode, 1, 1) = "N" Then
+                                        textafter = stock
+                                        If Mid(textafter, 1, 1) = "N" Then
                                             fullOrder = False
                                         End If
                                     End If
@@ -622,15 +618,15 @@ Public Class Form6
         Dim descstring As String
         Dim result As String
         Dim stocklength1 As Integer
-        Dim end1 As String = ""
+        Dim newnumber As String = ""
         Dim result3 As String
         Dim stocklength As Integer = 0
-        Dim stockcode2 As String
+        Dim numberordered As String
         Dim extract As Integer = 0
         Dim stocklength2 As Integer
-        Dim stockcode, midtrim As String
+        Dim stockcode, textbefore As String
         Dim stocklength22 As Integer
-        Dim startstockcode As String
+        Dim textafter As String
         Dim stock As String = "¦"
         Dim ErrorBuilder32 As String = ""
         Dim result4 As String = ""
@@ -643,12 +639,12 @@ Public Class Form6
             If ListBox1.SelectedIndex > -1 And Not TextBox1.Text = "" And TextBox1.Text.Length < 8 Then
                 descstring = ListBox1.SelectedItem
                 stocklength2 = descstring.IndexOf("Number ordered:-")
-                stockcode2 = Mid(descstring, stocklength2 + 17, 8)
-                end1 = TextBox1.Text.Trim()
+                numberordered = Mid(descstring, stocklength2 + 17, 8)
+                newnumber = TextBox1.Text.Trim()
 
-                If Integer.TryParse(stockcode2, extract) Then
-                    stockcode2 = extract.ToString()
-                    stockcode2 = stockcode2.Trim()
+                If Integer.TryParse(numberordered, extract) Then
+                    numberordered = extract.ToString()
+                    numberordered = numberordered.Trim()
                 End If
                 'now you have the actual selected item and index
                 stocklength22 = 0
@@ -675,9 +671,9 @@ Public Class Form6
                 stocklength22 = stocklength22 - stocklength
                 ' Same record rebuild as in Button2_Click, but the new number from TextBox1
                 ' replaces number ordered. The received flag and later fields are kept.
-                midtrim = Mid(result, 1, stocklength22) + "#" + end1 + "#"
-                startstockcode = Mid(result, stocklength22 + 1)
-                stock = startstockcode
+                textbefore = Mid(result, 1, stocklength22) + "#" + newnumber + "#"
+                textafter = Mid(result, stocklength22 + 1)
+                stock = textafter
 
                 stocklength = stock.IndexOf("#")
                 stocklength = stocklength + 2
@@ -685,32 +681,32 @@ Public Class Form6
                 stocklength = stock.IndexOf("#")
                 stocklength = stocklength + 2
                 stock = Mid(stock, stocklength)
-                startstockcode = stock
+                textafter = stock
                 ' Stock in stock.txt was already raised by the old number when the item was marked
                 ' received, and nothing here changes it, hence the warning. If the flag is neither
                 ' Y nor N, nothing is saved.
-                If Mid(startstockcode, 1, 1) = "Y" Then
-                    result3 = MsgBox("This item was marked as " + stockcode2 + "  received and was added to stock amount in database. If you continue please manually adjust amount in stock. Continue?", MsgBoxStyle.YesNo)
+                If Mid(textafter, 1, 1) = "Y" Then
+                    result3 = MsgBox("This item was marked as " + numberordered + "  received and was added to stock amount in database. If you continue please manually adjust amount in stock. Continue?", MsgBoxStyle.YesNo)
                     If result3 = vbYes Then
-                        result4 = SaveTextToFile((midtrim + startstockcode), My.Settings.newdirect & "ReplenOrder.txt", ErrorBuilder32)
+                        result4 = SaveTextToFile((textbefore + textafter), My.Settings.newdirect & "ReplenOrder.txt", ErrorBuilder32)
                         If ErrorBuilder32 <> "" Then
                             MsgBox("Error saving replen file")
                             Exit Sub
                         End If
                         poplist_replen()
-                        MsgBox("Amount ordered changed from " + stockcode2 + " to " + end1 + " for selected item", MsgBoxStyle.Exclamation, "Information")
+                        MsgBox("Amount ordered changed from " + numberordered + " to " + newnumber + " for selected item", MsgBoxStyle.Exclamation, "Information")
                     Else
 
                     End If
                 End If
-                If Mid(startstockcode, 1, 1) = "N" Then
-                    result4 = SaveTextToFile((midtrim + startstockcode), My.Settings.newdirect & "ReplenOrder.txt", ErrorBuilder32)
+                If Mid(textafter, 1, 1) = "N" Then
+                    result4 = SaveTextToFile((textbefore + textafter), My.Settings.newdirect & "ReplenOrder.txt", ErrorBuilder32)
                     If ErrorBuilder32 <> "" Then
                         MsgBox("Error saving replen file")
                         Exit Sub
                     End If
                     poplist_replen()
-                    MsgBox("Amount ordered changed from " + stockcode2 + " to " + end1 + " for selected item", MsgBoxStyle.Exclamation, "Information")
+                    MsgBox("Amount ordered changed from " + numberordered + " to " + newnumber + " for selected item", MsgBoxStyle.Exclamation, "Information")
                 End If
 
 
