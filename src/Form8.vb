@@ -59,21 +59,21 @@ Public Class Form8
     Private Sub Button1_Click(sender As Object, e As EventArgs) Handles Button1.Click
 
         Dim workdate As Date = Today
-        Dim file1 As String
-        Dim work9 As String = ""
-        Dim work8 As String = ""
+        Dim invoicefile As String
+        Dim stockbefore As String = ""
+        Dim stockcount As String = ""
         Dim outputstring As String = ""
-        Dim workedit As String = ""
-        Dim work12 As String = ""
-        Dim work10 As String = ""
+        Dim orderline As String = ""
+        Dim stockdesc As String = ""
+        Dim stockafter As String = ""
         Dim writeok As String = ""
         Dim errdata As String = ""
         Dim writeok1 As String = ""
         Dim doldstrip As Integer = 0
         Dim doldstrip1 As Integer = 0
-        Dim work14 As Integer = 0
+        Dim numberordered As Integer = 0
         Dim newstocklevel As Integer = 0
-        Dim specialti As String = ""
+        Dim invoicenotes As String = ""
 
         '
         ' Validation
@@ -93,12 +93,10 @@ Public Class Form8
         If TextBox6.Text = "" Then TextBox6.Text = " "
         If TextBox7.Text = "" Then TextBox7.Text = " "
         '
-        specialti = specialti & TextBox7.Text
+        invoicenotes = invoicenotes & TextBox7.Text
 
-        Dim workord9 As String = ""
         Dim ErrInfo2 As String = ""
-        workord9 = GetFileContents(My.Settings.newdirect & "NextInvoiceNo.txt", ErrInfo2)
-        nextinvno = workord9   ' GLOBAL VARIABLE
+        nextinvno = GetFileContents(My.Settings.newdirect & "NextInvoiceNo.txt", ErrInfo2)   ' GLOBAL VARIABLE
         '
         If ErrInfo2 <> "" Then ' ERROR READING NEXT INVOICE NUMBER HENCE END
             MsgBox("Error reading next invoice number in file 'NextInvoiceNo.txt'")
@@ -106,23 +104,23 @@ Public Class Form8
             Exit Sub
         End If
 
-        Dim narrins1 As Integer = 0
-        Dim picreject As Integer
+        Dim nextno As Integer = 0
+        Dim shortby As Integer
         '
-        file1 = My.Settings.newdirect & nextinvno & "Invoice.txt"
+        invoicefile = My.Settings.newdirect & nextinvno & "Invoice.txt"
         '
-        Dim number8 As Integer
-        If Integer.TryParse(nextinvno, number8) Then
+        Dim invno As Integer
+        If Integer.TryParse(nextinvno, invno) Then
         Else
             MsgBox("Error reading next inoice number." &
                     "Check file 'NextInvoiceNo.txt' present and has an integer")
             Exit Sub
         End If
         '
-        narrins1 = number8 + 1
+        nextno = invno + 1
         ' The number is advanced before the invoice is written, so it is used up even if a later
         ' step fails. If it cannot be advanced, nothing is done, as the number would be used again.
-        writeok1 = SaveTextToFile(narrins1.ToString, My.Settings.newdirect & "NextInvoiceNo.txt", errdata)
+        writeok1 = SaveTextToFile(nextno.ToString, My.Settings.newdirect & "NextInvoiceNo.txt", errdata)
         If errdata <> "" Then
             MsgBox("Error saving next invoice number in file 'NextInvoiceNo.txt'")
             Exit Sub
@@ -147,79 +145,79 @@ Public Class Form8
             MsgBox("Error reading file stock.txt - check it exists and not been deleted")
             Exit Sub
         End If
-        Dim work3 As String = ""
-        Dim work4 As Integer = 0
+        Dim reststock As String = ""
+        Dim hashpos As Integer = 0
         For i As Integer = 0 To (ListBox1.Items.Count - 1)
             outputstring = outputstring & ListBox1.Items.Item(i) & "#"
-            workedit = ListBox1.Items.Item(i)
+            orderline = ListBox1.Items.Item(i)
             ' The ORDER TOTAL line is already in outputstring before this check. Lines after it
             ' are neither written nor taken from stock.
-            If Mid(workedit, 1, 11) = "ORDER TOTAL" Then Exit For
+            If Mid(orderline, 1, 11) = "ORDER TOTAL" Then Exit For
             '
             ' GET STOCK DESCRIPTION AND NUMBER ORDERED FROM ORDER LINE
             '
-            doldstrip = workedit.IndexOf("Desc:") + 6
-            doldstrip1 = workedit.IndexOf("Loc:")
+            doldstrip = orderline.IndexOf("Desc:") + 6
+            doldstrip1 = orderline.IndexOf("Loc:")
             ' "Desc:" has 5 characters, so IndexOf + 6 is the 1-based position just after it. The
             ' length stops one character before "Loc:", and the result is then trimmed.
-            work12 = Mid(workedit, doldstrip, doldstrip1 - doldstrip)
-            work12 = work12.Trim
+            stockdesc = Mid(orderline, doldstrip, doldstrip1 - doldstrip)
+            stockdesc = stockdesc.Trim
 
             ' "No. Ordered: " has 13 characters. The count must fit in the next six characters and
             ' be numeric, or CInt throws.
-            doldstrip = workedit.IndexOf("No. Ordered: ") + 14
-            work14 = CInt(Mid(workedit, doldstrip, 6))
+            doldstrip = orderline.IndexOf("No. Ordered: ") + 14
+            numberordered = CInt(Mid(orderline, doldstrip, 6))
             '
             '  MUST WRITE STOCK HERE BEFORE READING NEXT LINE SO STOCK IS REAL TIME
             If linetoedit = "" Then
                 ' The stock text must hold each record as "#description#count#rest". The
                 ' description is found as a whole field, between two '#', and the '#' index + 1 is
                 ' its 0-based start; an item no longer in the stock file is left out. Mid is 1-based
-                ' while IndexOf is 0-based, so work3 starts on the '#' before the description, and
-                ' work9 keeps everything before the description, including that '#'.
-                work4 = stock.IndexOf("#" & work12 & "#") + 1  ' Stock file = stock
-                If work4 = 0 Then Continue For
-                work3 = Mid(stock, work4)
-                work9 = Mid(stock, 1, work4)
+                ' while IndexOf is 0-based, so reststock starts on the '#' before the description, and
+                ' stockbefore keeps everything before the description, including that '#'.
+                hashpos = stock.IndexOf("#" & stockdesc & "#") + 1  ' Stock file = stock
+                If hashpos = 0 Then Continue For
+                reststock = Mid(stock, hashpos)
+                stockbefore = Mid(stock, 1, hashpos)
 
                 ' The first '#' is the one just before the description. Adding 2 turns its 0-based
                 ' index into the 1-based position after it.
-                doldstrip1 = work3.IndexOf("#") ' STRIP TO END OF DESC
+                doldstrip1 = reststock.IndexOf("#") ' STRIP TO END OF DESC
                 doldstrip1 = doldstrip1 + 2
-                work3 = Mid(work3, doldstrip1)
-                ' This '#' ends the description, so work3 now starts at the stock count.
-                doldstrip1 = work3.IndexOf("#") ' STRIP TO NEXT POSITION
+                reststock = Mid(reststock, doldstrip1)
+                ' This '#' ends the description, so reststock now starts at the stock count.
+                doldstrip1 = reststock.IndexOf("#") ' STRIP TO NEXT POSITION
                 doldstrip1 = doldstrip1 + 2
-                work3 = Mid(work3, doldstrip1)
-                work4 = work3.IndexOf("#")
-                work8 = Mid(work3, 1, work4)
-                ' This skips past the '#' after the count. work10 keeps the rest of the stock text
+                reststock = Mid(reststock, doldstrip1)
+                hashpos = reststock.IndexOf("#")
+                stockcount = Mid(reststock, 1, hashpos)
+                ' This skips past the '#' after the count. stockafter keeps the rest of the stock text
                 ' unchanged.
-                work3 = Mid(work3, work4 + 2)
-                work10 = work3
+                reststock = Mid(reststock, hashpos + 2)
+                stockafter = reststock
                 '
-                Dim number3 As Integer
-                ' If the stored count does not parse, number3 stays 0. The whole order is then
+                Dim amountinstock As Integer
+                ' If the stored count does not parse, amountinstock stays 0. The whole order is then
                 ' reported as short and the stock is set to 0.
-                If Integer.TryParse(work8, number3) Then ' number3 - stock in file
+                If Integer.TryParse(stockcount, amountinstock) Then ' amountinstock - stock in file
 
                 End If
-                newstocklevel = number3 - work14 ' NO. ORDERED
+                newstocklevel = amountinstock - numberordered ' NO. ORDERED
 
                 If newstocklevel < 0 Then
-                    picreject = newstocklevel * -1
-                    MsgBox("Stock Item:  " & work12 & "  ran out of stock whilst processing this order." & Environment.NewLine &
+                    shortby = newstocklevel * -1
+                    MsgBox("Stock Item:  " & stockdesc & "  ran out of stock whilst processing this order." & Environment.NewLine &
                                "Probably due to another invoice being processed at same time" & Environment.NewLine &
-                               "Short by " & picreject.ToString & "  Stock now zero in database for this item. Please adjust invoice cost. This info added to invoice notes")
-                    specialti = "Stock Item:  " & work12 & "  ran out of stock whilst processing this order." &
-                        "Short by " & picreject.ToString & "  Stock now zero in database for this item. Please adjust invoice costs." & specialti
+                               "Short by " & shortby.ToString & "  Stock now zero in database for this item. Please adjust invoice cost. This info added to invoice notes")
+                    invoicenotes = "Stock Item:  " & stockdesc & "  ran out of stock whilst processing this order." &
+                        "Short by " & shortby.ToString & "  Stock now zero in database for this item. Please adjust invoice costs." & invoicenotes
                     newstocklevel = 0
 
                 End If
 
                 ' Rebuilds the text as before, with only the count replaced. For example, a count
                 ' of 12 with 5 ordered gives 7; with 15 ordered it gives 0 and a shortfall of 3.
-                stock = work9 & work12 & "#" & newstocklevel.ToString() & "#" & work10
+                stock = stockbefore & stockdesc & "#" & newstocklevel.ToString() & "#" & stockafter
                 ' SAVE AMENDED STOCK FILE HERE
                 record2 = SaveTextToFile(stock, My.Settings.newdirect & "stock.txt", errdata)
             End If
@@ -233,16 +231,16 @@ Public Class Form8
         End If
         ' The last order field already ends in '#', so the notes follow "##*#". Shortfall messages
         ' are placed before the staff notes.
-        outputstring = outputstring & "#*#" & specialti
+        outputstring = outputstring & "#*#" & invoicenotes
 
         '
         ' CHECK IF INVOICE ALREADY EXISTS
-        Dim work16 As String = ""
+        Dim invoicetext As String = ""
         Dim errdata3 As String = ""
-        work16 = GetFileContents(file1, errdata3)
+        invoicetext = GetFileContents(invoicefile, errdata3)
         ' Any read error counts as "no such invoice", not only a missing file.
         If errdata3 <> "" Then ' INVOICE FILE NOT FOUND - HENCE NEW INVOICE
-            writeok = SaveTextToFile(outputstring, file1, errdata)
+            writeok = SaveTextToFile(outputstring, invoicefile, errdata)
 
             If errdata = "" Then
                 MsgBox("Invoice successfully created - Invoice number: " & nextinvno, vbExclamation, "Information")
@@ -251,27 +249,26 @@ Public Class Form8
             End If
             Me.Close()
         Else ' INVOICE FILE ALREADY EXISTS - TAKE NEXT INVOICE NUMBER
-            ' The number file already holds number8 + 1 from the earlier save, so the invoice
+            ' The number file already holds invno + 1 from the earlier save, so the invoice
             ' takes that number and the file is advanced again.
-            workord9 = GetFileContents(My.Settings.newdirect & "NextInvoiceNo.txt", ErrInfo2)
-            nextinvno = workord9   ' GLOBAL VARIABLE
+            nextinvno = GetFileContents(My.Settings.newdirect & "NextInvoiceNo.txt", ErrInfo2)   ' GLOBAL VARIABLE
             '
             If ErrInfo2 = "" Then
-                file1 = My.Settings.newdirect & nextinvno & "Invoice.txt"
+                invoicefile = My.Settings.newdirect & nextinvno & "Invoice.txt"
                 ' The invoice text starts with its number, which is now the new one.
                 outputstring = nextinvno & outputstring.Substring(outputstring.IndexOf("#"))
                 '
-                If Integer.TryParse(nextinvno, number8) Then
-                    narrins1 = number8 + 1
-                    writeok1 = SaveTextToFile(narrins1.ToString, My.Settings.newdirect & "NextInvoiceNo.txt", errdata)
+                If Integer.TryParse(nextinvno, invno) Then
+                    nextno = invno + 1
+                    writeok1 = SaveTextToFile(nextno.ToString, My.Settings.newdirect & "NextInvoiceNo.txt", errdata)
                 End If
             Else
-                ' file1 still names the existing invoice, so nothing is written over it.
+                ' invoicefile still names the existing invoice, so nothing is written over it.
                 errdata = ErrInfo2
             End If
 
             ' Nor is an invoice written under a number that the number file was not advanced past.
-            If errdata = "" Then writeok = SaveTextToFile(outputstring, file1, errdata)
+            If errdata = "" Then writeok = SaveTextToFile(outputstring, invoicefile, errdata)
             If errdata = "" Then
                 MsgBox("Invoice successfully created - Invoice number: " & nextinvno, vbExclamation, "Information")
             Else
