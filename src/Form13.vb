@@ -72,35 +72,33 @@ Public Class Form13
         Dim TempChar1 As String = ""
 
         ListBox1.Items.Clear()
-        Dim answer As String
-        Dim answer1 As String
-        Dim answer2 As Integer = 0
-        Dim tempInd As String = ""
+        Dim NextInvNo As String
+        Dim LastInvNo As Integer = 0
+        Dim InvDate As String = ""
         Dim tempCost As String = ""
         Dim tempLine2 As String = ""
 
 
         ' ErrMsg must start empty, because GetFileContents only writes it on failure and success
         ' is judged by it staying blank.
-        answer1 = GetFileContents(My.Settings.newdirect & "NextInvoiceNo.txt", ErrMsg) 'contains next available invoice no.
+        NextInvNo = GetFileContents(My.Settings.newdirect & "NextInvoiceNo.txt", ErrMsg) 'contains next available invoice no.
 
-        answer = answer1
         If ErrMsg = "" Then
 
             ' The file holds the next free number, so the last invoice is one less. For example, a
             ' file holding 57 gives 56.
-            If Integer.TryParse(answer, answer2) Then answer2 = answer2 - 1
+            If Integer.TryParse(NextInvNo, LastInvNo) Then LastInvNo = LastInvNo - 1
         Else
 
             MsgBox("Error reading NextInvoiceNo.txt")
 
         End If
 
-        '  answer2 is now the number of the last invoice allocated
+        '  LastInvNo is now the number of the last invoice allocated
 
         ' Walks back from the last invoice number, newest first, over at most 200 files. If
-        ' NextInvoiceNo.txt could not be read or parsed, answer2 stays 0 and the walk starts at 0.
-        For n = answer2 To answer2 - 199 Step -1
+        ' NextInvoiceNo.txt could not be read or parsed, LastInvNo stays 0 and the walk starts at 0.
+        For n = LastInvNo To LastInvNo - 199 Step -1
 
             strFile = My.Settings.newdirect & n.ToString & "Invoice.txt"  'concatenate path with 'Invoice.txt' in order to calculate the file name
 
@@ -132,7 +130,7 @@ Public Class Form13
                 TempLine = Mid(Contents, m)
               
                 ' The field after the first # is taken as a fixed 10-character date.
-                tempInd = Mid(Contents, m, 10) 'we have the date (well string anyway) so save it
+                InvDate = Mid(Contents, m, 10) 'we have the date (well string anyway) so save it
 
                 ' Skips the 10 date characters plus the # after them.
                 m = m + 11
@@ -180,7 +178,7 @@ Public Class Form13
                 Next
 
                 ' Row layout is number, date, then that last field.
-                ListBox1.Items.Add(n.ToString & "  " & tempInd & "  " & TempChar1) ' add to listbox
+                ListBox1.Items.Add(n.ToString & "  " & InvDate & "  " & TempChar1) ' add to listbox
             End If
         Next n
 
@@ -253,7 +251,7 @@ Public Class Form13
         ''' Character offset into strText reached so far. It is kept between OnPrintPage calls so
         ''' each page continues where the last one stopped.
         ''' </summary>
-        Private h As Integer
+        Private CharPos As Integer
 
         Protected Overrides Sub OnPrintPage(ev As PrintPageEventArgs) 'performs the print
             MyBase.OnPrintPage(ev)
@@ -281,34 +279,34 @@ Public Class Form13
             Dim rColumn As New RectangleF(xPos, yPos, PageWidth, PageHeight) 'area of the page the text is drawn in
             Dim aStringFormat As New StringFormat(StringFormatFlags.LineLimit) 'only whole lines are laid out, partial lines at the bottom of the area are suppressed
 
-            Dim CharsFitted As Integer 'needed after measuring but not used
-            Dim CharsFitted1 As Integer
-            ' With LineLimit, CharsFitted1 is the number of characters that fit whole lines on
-            ' this page, and it is used to advance h. h counts the characters already printed, so
-            ' the page starts at 1-based position h + 1.
-            ev.Graphics.MeasureString(Mid(strText, h + 1), Font, New SizeF(PageWidth, PageHeight), aStringFormat, CharsFitted1, CharsFitted)
+            Dim LinesFilled As Integer 'needed after measuring but not used
+            Dim CharsFitted As Integer
+            ' With LineLimit, CharsFitted is the number of characters that fit whole lines on
+            ' this page, and it is used to advance CharPos. CharPos counts the characters already
+            ' printed, so the page starts at 1-based position CharPos + 1.
+            ev.Graphics.MeasureString(Mid(strText, CharPos + 1), Font, New SizeF(PageWidth, PageHeight), aStringFormat, CharsFitted, LinesFilled)
 
-            'draws string to be printed to printer. each time it is called h moves further into strText
+            'draws string to be printed to printer. each time it is called CharPos moves further into strText
 
-            ev.Graphics.DrawString(Mid(strText, h + 1), Font, Brushes.Black, rColumn, aStringFormat)
+            ev.Graphics.DrawString(Mid(strText, CharPos + 1), Font, Brushes.Black, rColumn, aStringFormat)
             'graphics takes the text, font, brush, area and formatting
 
 
-            h += CharsFitted1
+            CharPos += CharsFitted
 
-            If (h < strText.Length) Then
+            If (CharPos < strText.Length) Then
                 ev.HasMorePages = True
             Else
                 ev.HasMorePages = False
                 ' Resets the offset so printing the same document again starts at the beginning.
-                h = 0
+                CharPos = 0
 
             End If
 
         End Sub
 
         ''' <summary>
-        ''' Mid rejects a start of 0, so the first page (h = 0) reads from position 1.
+        ''' Mid rejects a start of 0, so the first page (CharPos = 0) reads from position 1.
         ''' </summary>
         Function UpgradeZeros(Input As Integer) As Integer
             If Input = 0 Then
