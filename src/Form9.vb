@@ -250,13 +250,13 @@ Public Class Form9
         Dim txt As String = TextBox1.Text
         Dim pos As Integer = TextBox1.SelectionStart
         Dim c As String
-        Dim charsToRemove As String = ""
+        Dim charsToKeep As String = ""
         Dim removedChars As Integer
         ' Only digits survive, plus CR and LF.
-        charsToRemove = "1234567890" & vbCrLf
+        charsToKeep = "1234567890" & vbCrLf
         For i = 0 To TextBox1.Text.Length - 1
             c = TextBox1.Text.Substring(i, 1)
-            If charsToRemove.Contains(c) = False Then 'Char does not belong to the valid chars list
+            If charsToKeep.Contains(c) = False Then 'Char does not belong to the valid chars list
                 txt = txt.Replace(c, String.Empty)
                 ' removedChars is 1 however many characters were removed, so the caret steps back
                 ' one place.
@@ -271,7 +271,7 @@ Public Class Form9
 
     Private Sub Button2_Click(sender As Object, e As EventArgs) Handles Button2.Click 'commit changes
         Dim infile As String = ""
-        Dim namey As String = Mid(Label10.Text, 15)
+        Dim invdate As String = Mid(Label10.Text, 15)
         Dim notesy As String = TextBox8.Text.Trim
         Dim DirFile As String
         Dim IErrInfo As String = ""
@@ -285,7 +285,7 @@ Public Class Form9
 
         Dim filename = My.Settings.newdirect & TextBox1.Text.Trim & "Invoice.txt"
 
-        infile = TextBox1.Text.Trim & "#" & namey & "#" & TextBox2.Text & "#" & TextBox3.Text & "#" & TextBox4.Text & "#"
+        infile = TextBox1.Text.Trim & "#" & invdate & "#" & TextBox2.Text & "#" & TextBox3.Text & "#" & TextBox4.Text & "#"
         infile = infile & TextBox5.Text & "#" & TextBox6.Text & "#" & TextBox7.Text & "#"
         For i = 0 To ListBox1.Items.Count - 1
             infile = infile & ListBox1.Items(i) & "#"
@@ -417,7 +417,7 @@ Public Class Form9
 
             Dim infile As String = ""
             ' "Invoice date: " is 14 characters, so the date starts at position 15.
-            Dim namey As String = Mid(Label10.Text, 15)
+            Dim invdate As String = Mid(Label10.Text, 15)
             Dim notesy As String = TextBox8.Text.Trim
             Dim DirFile As String
             Dim IErrInfo As String = ""
@@ -435,7 +435,7 @@ Public Class Form9
             ' The saved layout, which Button1_Click reads back, is
             ' number#date#name#addr1#addr2#addr3#addr4#tel#line#...#line##*#notes. The reader
             ' expects the date to be exactly 10 characters.
-            infile = TextBox1.Text.Trim & "#" & namey & "#" & TextBox2.Text & "#" & TextBox3.Text & "#" & TextBox4.Text & "#"
+            infile = TextBox1.Text.Trim & "#" & invdate & "#" & TextBox2.Text & "#" & TextBox3.Text & "#" & TextBox4.Text & "#"
             infile = infile & TextBox5.Text & "#" & TextBox6.Text & "#" & TextBox7.Text & "#"
             For i = 0 To ListBox1.Items.Count - 1
                 infile = infile & ListBox1.Items(i) & "#"
@@ -477,14 +477,14 @@ Public Class Form9
         Dim txt As String = TextBox10.Text
         Dim pos As Integer = TextBox10.SelectionStart
         Dim c As String
-        Dim charsToRemove As String = ""
+        Dim charsToKeep As String = ""
         Dim removedChars As Integer
         ' Digits, "-" and "." are kept. Text such as "1-2" still gets through and is treated as 0
         ' by TryParse.
-        charsToRemove = "1234567890-." & vbCrLf 'enter valid chars to keep in this string
+        charsToKeep = "1234567890-." & vbCrLf 'enter valid chars to keep in this string
         For i = 0 To TextBox10.Text.Length - 1
             c = TextBox10.Text.Substring(i, 1)
-            If charsToRemove.Contains(c) = False Then 'Char does not belong to the valid chars list
+            If charsToKeep.Contains(c) = False Then 'Char does not belong to the valid chars list
                 txt = txt.Replace(c, String.Empty)
                 removedChars = 1
             End If
