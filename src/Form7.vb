@@ -43,7 +43,7 @@ Public Class Form7
         Dim numberinstock As Integer = 0
         Dim preceedingtext As String = ""
         Dim posofunitprice As Integer = 0
-        Dim thetext2 As String = ""
+        Dim pricetext As String = ""
         Dim numberordered As Integer
         Dim orderedcost As Decimal = 0.0
         Dim unitprice As Decimal = 0.0
@@ -71,8 +71,8 @@ Public Class Form7
                 ' are read, and a failed parse leaves the line total at 0.
                 posofunitprice = preceedingtext.IndexOf("Unit Price:-") + 13
 
-                thetext2 = Mid(preceedingtext, posofunitprice, 8)
-                If Decimal.TryParse(thetext2, unitprice) Then
+                pricetext = Mid(preceedingtext, posofunitprice, 8)
+                If Decimal.TryParse(pricetext, unitprice) Then
                     orderedcost = numberordered * unitprice
                 End If
                 preceedingtext = preceedingtext + orderedcost.ToString
@@ -93,25 +93,25 @@ Public Class Form7
         ListBox1.Items.Clear()
         Dim count1 As Integer = 1
         Dim preceedingtext As String = ""
-        Dim yy As String = ""
-        Dim beforearrows As String
-        Dim thestockdirect As String = ""
+        Dim rowstart As String = ""
+        Dim fullline As String
+        Dim stocktext As String = ""
         Dim myerrorbox As String = ""
-        Dim firstprojbit As String = ""
+        Dim field As String = ""
 
         ' On a read failure GetFileContents returns Nothing and fills the error text. The error
         ' check comes first, and AndAlso skips the Length call in that case.
-        thestockdirect = GetFileContents(My.Settings.newdirect + "stock.txt", myerrorbox)
+        stocktext = GetFileContents(My.Settings.newdirect + "stock.txt", myerrorbox)
 
         ' STOCK ITEM DISPLAY AS FULL TEXT BOXES
-        If myerrorbox = "" AndAlso thestockdirect.Length > 4 Then
+        If myerrorbox = "" AndAlso stocktext.Length > 4 Then
             Dim arrowposition As Integer
             Dim posofnextbit As Integer
             Dim rawlinefromfile As String = ""
-            rawlinefromfile = thestockdirect
+            rawlinefromfile = stocktext
             ' The number of records read is the number of "¦" in the file, so a setting that has
             ' fallen out of step with the file cannot run past its end.
-            For x = 1 To thestockdirect.Where(Function(c) c = "¦"c).Count
+            For x = 1 To stocktext.Where(Function(c) c = "¦"c).Count
 
                 arrowposition = rawlinefromfile.IndexOf("¦")
                 ' The character after the "¦" marker is at the 0-based index plus 2 in Mid. If
@@ -123,104 +123,104 @@ Public Class Form7
                 posofnextbit = rawlinefromfile.IndexOf("#")  ' hash search
 
                 ' check replacement for codenum
-                firstprojbit = Mid(rawlinefromfile, arrowposition, posofnextbit - arrowposition + 1)
+                field = Mid(rawlinefromfile, arrowposition, posofnextbit - arrowposition + 1)
                 ' A blank stock code is shown as a placeholder so the columns after it stay
                 ' aligned.
-                If firstprojbit.Length = 0 Or firstprojbit = " " Or firstprojbit = "" Or firstprojbit = "  " Then
-                    firstprojbit = "No stock code   "
+                If field.Length = 0 Or field = " " Or field = "" Or field = "  " Then
+                    field = "No stock code   "
                 End If
 
-                beforearrows = firstprojbit
+                fullline = field
                 arrowposition = posofnextbit + 2
-                firstprojbit = Mid(rawlinefromfile, arrowposition)
-                rawlinefromfile = firstprojbit
+                field = Mid(rawlinefromfile, arrowposition)
+                rawlinefromfile = field
 
                 ' get abb
-                posofnextbit = firstprojbit.IndexOf("#")  ' hash search
-                firstprojbit = Mid(firstprojbit, 1, posofnextbit)
+                posofnextbit = field.IndexOf("#")  ' hash search
+                field = Mid(field, 1, posofnextbit)
 
                 ' first part display = abb + *** the hash search : get the rest of the record for display in this part of line.
 
 
-                beforearrows = beforearrows + " -:-  " + firstprojbit
+                fullline = fullline + " -:-  " + field
 
-                ' get location into yy preceeded by str with code num
+                ' get location into rowstart preceeded by str with code num
                 arrowposition = posofnextbit + 2
-                firstprojbit = Mid(rawlinefromfile, arrowposition)
+                field = Mid(rawlinefromfile, arrowposition)
 
-                rawlinefromfile = firstprojbit
-                posofnextbit = firstprojbit.IndexOf("#")  ' hash search
-                firstprojbit = Mid(firstprojbit, 1, posofnextbit)
+                rawlinefromfile = field
+                posofnextbit = field.IndexOf("#")  ' hash search
+                field = Mid(field, 1, posofnextbit)
 
                 ' The stock count is padded by its own length so the count always sits at the
                 ' start of the line followed by spaces. For example, "5" gets 14 spaces, so the
                 ' first 8 characters are "5" and 7 spaces, and TryParse ignores the surrounding
                 ' whitespace. Button1 reads 8 characters here, Button2 reads 7, and Button3 drops
                 ' the first 7.
-                count1 = firstprojbit.Length
+                count1 = field.Length
                 ' run multiple times with length of description to get right gap before code+- 
 
                 ' just do 4 versions (will deal with all descriptions really)
 
                 If count1 = 1 Then
-                    firstprojbit = firstprojbit + "              "
+                    field = field + "              "
                 End If
                 If count1 = 2 Then
-                    firstprojbit = firstprojbit + "           "
+                    field = field + "           "
                 End If
                 If count1 = 3 Then
-                    firstprojbit = firstprojbit + "          "
+                    field = field + "          "
                 End If
                 If count1 = 4 Then
-                    firstprojbit = firstprojbit + "        "
+                    field = field + "        "
                 End If
                 If count1 > 4 Then
-                    firstprojbit = firstprojbit + "      "
+                    field = field + "      "
                 End If
                 If count1 > 5 Then
-                    firstprojbit = firstprojbit & ""
+                    field = field & ""
                 End If
 
-                beforearrows = firstprojbit + beforearrows
-                yy = beforearrows
+                fullline = field + fullline
+                rowstart = fullline
 
                 arrowposition = posofnextbit + 2
-                firstprojbit = Mid(rawlinefromfile, arrowposition)
-                rawlinefromfile = firstprojbit
-                posofnextbit = firstprojbit.IndexOf("#")  ' hash search
-                ' get purchase price at stock item in FIRSTPROJBIT
-                firstprojbit = Mid(firstprojbit, 1, posofnextbit)
-                beforearrows = beforearrows + "---       Replenish cost:-" + firstprojbit + " "
+                field = Mid(rawlinefromfile, arrowposition)
+                rawlinefromfile = field
+                posofnextbit = field.IndexOf("#")  ' hash search
+                ' get purchase price at stock item in field
+                field = Mid(field, 1, posofnextbit)
+                fullline = fullline + "---       Replenish cost:-" + field + " "
 
 
-                ' get selling price in stock  itme in FIRSTPROJBIT()
+                ' get selling price in stock  itme in field
                 arrowposition = posofnextbit + 2
-                firstprojbit = Mid(rawlinefromfile, arrowposition)
-                rawlinefromfile = firstprojbit
-                posofnextbit = firstprojbit.IndexOf("#")  ' hash search
-                firstprojbit = Mid(firstprojbit, 1, posofnextbit)
-                beforearrows = beforearrows + "       Sell at:-" + firstprojbit + " "
-                preceedingtext = preceedingtext + "    Unit Price:-" + firstprojbit + " "
+                field = Mid(rawlinefromfile, arrowposition)
+                rawlinefromfile = field
+                posofnextbit = field.IndexOf("#")  ' hash search
+                field = Mid(field, 1, posofnextbit)
+                fullline = fullline + "       Sell at:-" + field + " "
+                preceedingtext = preceedingtext + "    Unit Price:-" + field + " "
 
                 arrowposition = posofnextbit + 2
-                firstprojbit = Mid(rawlinefromfile, arrowposition)
-                rawlinefromfile = firstprojbit
-                posofnextbit = firstprojbit.IndexOf("#")  ' hash search
-                firstprojbit = Mid(firstprojbit, 1, posofnextbit)
-                beforearrows = beforearrows + "    LOCATED AT:-" + firstprojbit
-                preceedingtext = "  Loc:" + firstprojbit.Trim + "  " + preceedingtext
-                preceedingtext = yy + preceedingtext
+                field = Mid(rawlinefromfile, arrowposition)
+                rawlinefromfile = field
+                posofnextbit = field.IndexOf("#")  ' hash search
+                field = Mid(field, 1, posofnextbit)
+                fullline = fullline + "    LOCATED AT:-" + field
+                preceedingtext = "  Loc:" + field.Trim + "  " + preceedingtext
+                preceedingtext = rowstart + preceedingtext
 
                 preceedingtext = preceedingtext.Replace("-:-", " Desc:")
 
                 ' POPULATION FULL TEXT AS NOT YET MISSED OUT DESCRIPTION IN COLUMN ONE
-                my_unreadablelist(x - 1) = beforearrows
-                beforearrows = beforearrows.Replace("-:-", "    ")
-                beforearrows = beforearrows.Replace("---", "    ")
+                my_unreadablelist(x - 1) = fullline
+                fullline = fullline.Replace("-:-", "    ")
+                fullline = fullline.Replace("---", "    ")
                 ListBox1.Items.Add(preceedingtext)
 
                 preceedingtext = ""
-                yy = ""
+                rowstart = ""
 
             Next
         Else
@@ -242,12 +242,12 @@ Public Class Form7
         Dim numberinstock As Integer = 0
         Dim preceedingtext As String
         Dim posofunitprice As Integer
-        Dim thetext2 As String
+        Dim pricetext As String
         Dim numberordered As Integer
         Dim orderedcost As Decimal = 0.0
         Dim unitprice As Decimal = 0.0
         Dim inserthere As Integer
-        Dim theordernumora As String = ""
+        Dim numbertext As String = ""
         Dim posofnumordered As Integer = -1
 
         ' The message does not stop the handler. The SelectedIndex check further down is what
@@ -270,29 +270,29 @@ Public Class Form7
                     posofunitprice = ListBox2.SelectedIndex
                     preceedingtext = ListBox2.SelectedItem
                     If Integer.TryParse(TextBox1.Text, numberordered) Then
-                        theordernumora = numberordered.ToString
-                        theordernumora = theordernumora.Trim
+                        numbertext = numberordered.ToString
+                        numbertext = numbertext.Trim
                     End If
                     ' The quantity is checked against the stock count still shown at the start of
                     ' the order line.
                     If Integer.TryParse(Mid(ListBox2.SelectedItem, 1, 7), numberinstock) Then
                         If numberordered > numberinstock Then
-                            MsgBox("Cannot proceed - Ordering " + theordernumora + " exceeds " & numberinstock & " available in stock")
+                            MsgBox("Cannot proceed - Ordering " + numbertext + " exceeds " & numberinstock & " available in stock")
                         Else
                             ' Everything from the old quantity suffix onward is cut off before the
                             ' new one is added, so a new quantity replaces the old one instead of
                             ' piling up.
                             posofnumordered = preceedingtext.IndexOf("        No. Ordered: ")
                             If posofnumordered > -1 Then preceedingtext = Mid(preceedingtext, 1, posofnumordered)
-                            preceedingtext = preceedingtext + "        No. Ordered: " + theordernumora + "     ="
+                            preceedingtext = preceedingtext + "        No. Ordered: " + numbertext + "     ="
 
                             ' This uses the same offset as Button1: the 0-based index plus 12 for
                             ' the marker plus 1 for Mid gives the start of the price.
                             posofunitprice = preceedingtext.IndexOf("Unit Price:-") + 13
 
 
-                            thetext2 = Mid(preceedingtext, posofunitprice, 8)
-                            If Decimal.TryParse(thetext2, unitprice) Then
+                            pricetext = Mid(preceedingtext, posofunitprice, 8)
+                            If Decimal.TryParse(pricetext, unitprice) Then
                                 orderedcost = numberordered * unitprice
                             End If
 
@@ -320,20 +320,20 @@ Public Class Form7
         Dim mycost As Decimal = 0.0
         Dim myordercost As Decimal = 0.0
         Dim mycostasstring As String
-        Dim thetotal As String
+        Dim orderline As String
 
 
         For k = 0 To ListBox2.Items.Count - 1
             ' Dropping the first 7 characters removes the stock count column from what is passed
             ' on for invoicing.
-            thetotal = Mid(ListBox2.Items.Item(k), 8)
-            thetotal = thetotal.Trim
+            orderline = Mid(ListBox2.Items.Item(k), 8)
+            orderline = orderline.Trim
 
-            myfm8.ListBox1.Items.Add(thetotal)
+            myfm8.ListBox1.Items.Add(orderline)
             ' The first "=" in the line is taken as the one before the line total. For a 0-based
             ' index of 60, Mid starts at 62, which is the first character after "=".
-            poscost = thetotal.IndexOf("=") + 2
-            mycostasstring = Mid(thetotal, poscost)
+            poscost = orderline.IndexOf("=") + 2
+            mycostasstring = Mid(orderline, poscost)
             If Decimal.TryParse(mycostasstring, mycost) Then
                 myordercost = myordercost + mycost
             End If
