@@ -72,21 +72,21 @@ Public Class Form11
         Dim errmessage As String = ""
         Dim flen As Integer = TextBox2.Text.Length
         'first check name ends in "\" and is > 3 chars
-        Dim newfile As String = ""
-        Dim test As String = ""
+        Dim newfolder As String = ""
+        Dim testfile As String = ""
 
         If TextBox2.Text <> "" And TextBox2.Text.Length > 3 Then
             If Mid$(TextBox2.Text, flen) = "\" Then
-                newfile &= TextBox2.Text.Trim
-                test = newfile & "TESTOPTION12.txt"
-                SaveTextToFile("TEST", test, errmessage)
-                datafromfile = GetFileContents(test, errmessage)
+                newfolder &= TextBox2.Text.Trim
+                testfile = newfolder & "TESTOPTION12.txt"
+                SaveTextToFile("TEST", testfile, errmessage)
+                datafromfile = GetFileContents(testfile, errmessage)
 
                 If errmessage = "" And datafromfile = "TEST" Then
-                    My.Settings.newdirect = newfile
+                    My.Settings.newdirect = newfolder
                     My.Settings.Save()
 
-                    MsgBox("Success! Working directory changed to " & newfile & " You may have to copy files from old location unless you are starting a new database")
+                    MsgBox("Success! Working directory changed to " & newfolder & " You may have to copy files from old location unless you are starting a new database")
                     morestock = False
                     opt8flag = False
                     opt11flag = False

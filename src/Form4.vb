@@ -287,7 +287,7 @@ Public Class Form4
 
         Dim tempparam As Integer = 1
         Dim templine As String = ""
-        Dim destemp As String = ""
+        Dim stocklevel As String = ""
 
         Dim fromfile As String = ""
         Dim errfromfile As String = ""
@@ -350,7 +350,7 @@ Public Class Form4
                     hashtemp = hashtemp
                 End If
 
-                destemp = hashtemp
+                stocklevel = hashtemp
                 endstock = hashtemp + endstock
 
 
@@ -393,12 +393,12 @@ Public Class Form4
                 hashtemp = hashtemp.Replace("LOCATED AT:-", "            ")
 
 
-                ' destemp is the padded stock level, and only its first seven characters are
+                ' stocklevel is the padded stock level, and only its first seven characters are
                 ' parsed. Integer.TryParse sets the result to 0 on failure, so a non-numeric level
                 ' counts as 0 and is listed for any positive search value.
-                destemp = destemp.Trim
+                stocklevel = stocklevel.Trim
 
-                If Integer.TryParse(Mid(destemp, 1, 7), number_of_current_stock) Then
+                If Integer.TryParse(Mid(stocklevel, 1, 7), number_of_current_stock) Then
                 Else
                 End If
 

@@ -113,12 +113,12 @@ Public Class Form5
         Dim myline As Integer = -1
         Dim foundone As Boolean = False
         Dim tmpstring As String = ""
-        Dim tmpstring2 As String = ""
+        Dim ordertext As String = ""
         Dim filesavestatus = ""
-        Dim tempvar = ""
+        Dim errinfo = ""
         Dim printquestion As String
         Dim datelist As Date = Today
-        Dim tempstring = datelist.ToString("d") & " REPLENISH STOCK ORDER NEW ITEMS" & Environment.NewLine & "===========================================" & Environment.NewLine
+        Dim printtext = datelist.ToString("d") & " REPLENISH STOCK ORDER NEW ITEMS" & Environment.NewLine & "===========================================" & Environment.NewLine
         Dim idx As Integer = 0
 
         For idx = 0 To (Me.ListBox1.Items.Count - 1)
@@ -126,7 +126,7 @@ Public Class Form5
             ' Every listed item must carry an order quantity; the first item without one stops the
             ' loop, and nothing is saved or printed.
             If myline > 0 Then
-                tempstring = tempstring & Mid(ListBox1.Items.Item(idx), 8) & Environment.NewLine
+                printtext = printtext & Mid(ListBox1.Items.Item(idx), 8) & Environment.NewLine
 
                 tmpstring = ListBox1.Items.Item(idx)
                 ' Turns the display text into a "#"-separated record for the order file.
@@ -147,7 +147,7 @@ Public Class Form5
                 tmpstring = tmpstring.Trim
                 ' Each record starts with "¦" and ends with the flag N and today's short date, so
                 ' appended runs stay separable.
-                tmpstring2 = tmpstring2 & "¦" & tmpstring & "N#" & datelist.ToString("d") & "#"
+                ordertext = ordertext & "¦" & tmpstring & "N#" & datelist.ToString("d") & "#"
 
                 foundone = True
             Else
@@ -162,15 +162,15 @@ Public Class Form5
         ' order.
         If foundone = True And GlobalVariables.morestock = False Then
             'File Save code
-            filesavestatus = SaveTextToFile(tmpstring2, My.Settings.newdirect & "ReplenOrder.txt", tempvar)
+            filesavestatus = SaveTextToFile(ordertext, My.Settings.newdirect & "ReplenOrder.txt", errinfo)
             ' On a failed save the form stays open with its numbers, so the user can try again.
-            If tempvar <> "" Then
+            If errinfo <> "" Then
                 MsgBox("Error saving replenish stock order file 'ReplenOrder.txt'")
                 Exit Sub
             End If
             printquestion = MsgBox("Replenish stock order created - Please contact your suppliers with it - Printout this order?", vbYesNo)
             If printquestion = vbYes Then
-                Dim p As New TextPrint(tempstring)
+                Dim p As New TextPrint(printtext)
                 p.Font = New Font("Arial Narrow", 8.25F)
                 p.Print()
             End If
@@ -184,14 +184,14 @@ Public Class Form5
             ' An empty ErrInfo means the read did not throw; an empty existing file is also
             ' refused, so nothing is saved in either case.
             If loadrepfilecontents = "" And reporder <> "" Then
-                filesavestatus = SaveTextToFile(reporder & tmpstring2, My.Settings.newdirect & "ReplenOrder.txt", tempvar)
-                If tempvar <> "" Then
+                filesavestatus = SaveTextToFile(reporder & ordertext, My.Settings.newdirect & "ReplenOrder.txt", errinfo)
+                If errinfo <> "" Then
                     MsgBox("Error saving replenish stock order file 'ReplenOrder.txt'")
                     Exit Sub
                 End If
                 printquestion = MsgBox("Additions to replenish stock order complete with todays date - Please contact your suppliers with it - Printout addition(s)?", vbYesNo)
                 If printquestion = vbYes Then
-                    Dim p As New TextPrint(tempstring)
+                    Dim p As New TextPrint(printtext)
                     p.Font = New Font("Arial Narrow", 8.25F)
                     p.Print()
                 End If
