@@ -561,9 +561,9 @@ Public Class Form1
         Dim iCurrentPos As Integer
 
         Dim s = Me.TextBox1.SelectionStart
-        Dim lign As Integer = Me.TextBox1.GetLineFromCharIndex(s)
+        Dim iLine As Integer = Me.TextBox1.GetLineFromCharIndex(s)
 
-        If (lign > 34) Then
+        If (iLine > 34) Then
             ' The caret moves to the start of the 35th line, just after the 34th line feed, which
             ' keeps typing inside the saved rows.
             Me.TextBox1.SelectionStart = GetNthIndex(Me.TextBox1.Text, vbLf, 34) + 1
@@ -611,9 +611,9 @@ Public Class Form1
         Dim iCurrentPos As Integer
 
         Dim s = Me.TextBox2.SelectionStart
-        Dim lign As Integer = Me.TextBox2.GetLineFromCharIndex(s)
+        Dim iLine As Integer = Me.TextBox2.GetLineFromCharIndex(s)
 
-        If (lign > 34) Then
+        If (iLine > 34) Then
             Me.TextBox2.SelectionStart = GetNthIndex(Me.TextBox2.Text, vbLf, 34) + 1
 
         End If
@@ -648,9 +648,9 @@ Public Class Form1
 
         Dim iCurrentPos As Integer
         Dim s = Me.TextBox3.SelectionStart
-        Dim lign As Integer = Me.TextBox3.GetLineFromCharIndex(s)
+        Dim iLine As Integer = Me.TextBox3.GetLineFromCharIndex(s)
 
-        If (lign > 34) Then
+        If (iLine > 34) Then
             Me.TextBox3.SelectionStart = GetNthIndex(Me.TextBox3.Text, vbLf, 34) + 1
 
         End If
@@ -686,9 +686,9 @@ Public Class Form1
 
         Dim iCurrentPos As Integer
         Dim s = Me.TextBox4.SelectionStart
-        Dim lign As Integer = Me.TextBox4.GetLineFromCharIndex(s)
+        Dim iLine As Integer = Me.TextBox4.GetLineFromCharIndex(s)
 
-        If (lign > 34) Then
+        If (iLine > 34) Then
             Me.TextBox4.SelectionStart = GetNthIndex(Me.TextBox4.Text, vbLf, 34) + 1
 
         End If
@@ -723,9 +723,9 @@ Public Class Form1
 
         Dim iCurrentPos As Integer
         Dim s = Me.TextBox5.SelectionStart
-        Dim lign As Integer = Me.TextBox5.GetLineFromCharIndex(s)
+        Dim iLine As Integer = Me.TextBox5.GetLineFromCharIndex(s)
 
-        If (lign > 34) Then
+        If (iLine > 34) Then
             Me.TextBox5.SelectionStart = GetNthIndex(Me.TextBox5.Text, vbLf, 34) + 1
 
         End If
@@ -762,9 +762,9 @@ Public Class Form1
 
         Dim iCurrentPos As Integer
         Dim s = Me.TextBox6.SelectionStart
-        Dim lign As Integer = Me.TextBox6.GetLineFromCharIndex(s)
+        Dim iLine As Integer = Me.TextBox6.GetLineFromCharIndex(s)
 
-        If (lign > 34) Then
+        If (iLine > 34) Then
             Me.TextBox6.SelectionStart = GetNthIndex(Me.TextBox6.Text, vbLf, 34) + 1
 
         End If
