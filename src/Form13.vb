@@ -68,14 +68,12 @@ Public Class Form13
         Dim n As Integer = 0
         Dim m As Integer = 0
         Dim TempLine As String = ""
-        Dim TempChar As String
         Dim TempChar1 As String = ""
 
         ListBox1.Items.Clear()
         Dim NextInvNo As String
         Dim LastInvNo As Integer = 0
         Dim InvDate As String = ""
-        Dim tempCost As String = ""
         Dim tempLine2 As String = ""
 
 
@@ -140,15 +138,12 @@ Public Class Form13
                 m = TempLine.IndexOf("#")
                 'm is now the count of characters before the first occurence of #
 
-                tempCost = Mid(TempLine, 1, m) 'stores the cost of the invoice so stored for later
-
                 ' m counts the characters before the #, so m + 2 is the first character after it.
                 TempLine = Mid(TempLine, m + 2) 'temp line now contains everything after the cost 'Flow Ctrls#MD#VAT#...'
 
-                'Put m equal to position of next occurence of #, store the field before it and truncate
+                'Put m equal to position of next occurence of #, and truncate the field before it
 
                 m = TempLine.IndexOf("#")
-                TempChar = Mid(TempLine, 1, m) 'stores the invoice description
                 TempLine = Mid(TempLine, m + 2)
 
                 ' Skips three more fields, and the first pass of the loop below skips a fourth.

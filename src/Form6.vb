@@ -470,13 +470,13 @@ Public Class Form6
                             Exit Sub
                         End If
 
-                        Dim ee As String = ""
+                        Dim stocktext As String = ""
                         stocklength22 = 0
                         stocklength = 0
-                        ee = GetFileContents(My.Settings.newdirect & "stock.txt", ErrorBuilder2)
+                        stocktext = GetFileContents(My.Settings.newdirect & "stock.txt", ErrorBuilder2)
 
-                        If ErrorBuilder2 = "" AndAlso ee.Length > 4 Then
-                            stock = ee
+                        If ErrorBuilder2 = "" AndAlso stocktext.Length > 4 Then
+                            stock = stocktext
                             ' In stock.txt the field straight after the key holds the amount in
                             ' stock. The key is found as a whole field, between two '#', and the
                             ' '#' index + 2 is its 1-based start. textbefore keeps everything up to
@@ -485,11 +485,11 @@ Public Class Form6
                             If stocklength > -1 Then
                                 stocklength = stocklength + 2
                                 stocklength22 = stocklength
-                                stock = Mid(ee, stocklength)
+                                stock = Mid(stocktext, stocklength)
                                 stocklength = stock.IndexOf("#")
                                 stocklength22 = stocklength22 + stocklength
-                                textbefore = Mid(ee, 1, stocklength22)
-                                textafter = Mid(ee, stocklength22 + 1)
+                                textbefore = Mid(stocktext, 1, stocklength22)
+                                textafter = Mid(stocktext, stocklength22 + 1)
 
                                 stocklength = textafter.IndexOf("#")
                                 stock = Mid(textafter, 1, stocklength)
