@@ -173,8 +173,8 @@ Public Class Form8
                 ' The stock text must hold each record as "#description#count#rest". The
                 ' description is found as a whole field, between two '#', and the '#' index + 1 is
                 ' its 0-based start; an item no longer in the stock file is left out. Mid is 1-based
-                ' while IndexOf is 0-based, so reststock starts on the '#' before the description, and
-                ' stockbefore keeps everything before the description, including that '#'.
+                ' while IndexOf is 0-based, so reststock starts on the '#' before the description,
+                ' and stockbefore keeps everything before the description, including that '#'.
                 hashpos = stock.IndexOf("#" & stockdesc & "#") + 1  ' Stock file = stock
                 If hashpos = 0 Then Continue For
                 reststock = Mid(stock, hashpos)
@@ -191,8 +191,8 @@ Public Class Form8
                 reststock = Mid(reststock, doldstrip1)
                 hashpos = reststock.IndexOf("#")
                 stockcount = Mid(reststock, 1, hashpos)
-                ' This skips past the '#' after the count. stockafter keeps the rest of the stock text
-                ' unchanged.
+                ' This skips past the '#' after the count. stockafter keeps the rest of the stock
+                ' text unchanged.
                 reststock = Mid(reststock, hashpos + 2)
                 stockafter = reststock
                 '
